@@ -1,0 +1,4 @@
+Partial Public Class frmCommandWindow
+    Inherits System.Windows.Forms.Form
+
+End Class

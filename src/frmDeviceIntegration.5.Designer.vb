@@ -1,0 +1,62 @@
+Partial Class frmDeviceIntegration
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtSecondFeidlenght As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtthirdfeildlengh As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtfourthfeildlength As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtQtyFieldIdentificationValue As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtWeightfiealdIdentification As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtconversionfactor As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtQuery As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblPort As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbPort As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents cmbPolePort As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents lblPolePort As DCSCustomControls.LabelDCS
+    Friend WithEvents MainTable As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents TableLayoutPanel1 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents TableLayoutPanel2 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents TableLayoutPanel3 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents TableLayoutPanel4 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents TableLayoutPanel5 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS1 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS2 As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbSixthfeildvalueandlength As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents txtSixthfeildlength As DCSCustomControls.TextBoxDCS
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanelDCS2 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblInvLength As DCSCustomControls.LabelDCS
+    Friend WithEvents lblInvFeildName As DCSCustomControls.LabelDCS
+    Friend WithEvents txtInDeviceModelNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblInvDeviceModelNo As DCSCustomControls.LabelDCS
+    Friend WithEvents lblCheckDigitIdentificationvalue As DCSCustomControls.LabelDCS
+    Friend WithEvents lblInvSecondfeildnameandlength As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS15 As DCSCustomControls.LabelDCS
+    Friend WithEvents lblInvthirdfieldnameandlenth As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbInvThirdFieldname As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents cmbInvSecondfeildname As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents txtInvThirdFeildlength As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtInvSecondfeildlength As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtcheckdigitidentificationvalue As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtInvString As DCSCustomControls.TextBoxDCS
+    Friend WithEvents tgsInvoiceNoScaning As JCS.ToggleSwitch
+    Friend WithEvents lblInvoiceScaning As DCSCustomControls.LabelDCS
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanelDCS3 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents BtnSaveInv As System.Windows.Forms.Button
+    Friend WithEvents btncloseInvNo As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanelDCS4 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS3 As DCSCustomControls.LabelDCS
+    Friend WithEvents TextBoxDCS1 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtQtyFieldIdentificationValueQR As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS4 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS5 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS6 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS12 As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbSecondfeildnameandlengthQR As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents LabelDCS13 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS14 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS16 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS17 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS18 As DCSCustomControls.LabelDCS
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmInwardtransaction
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblEcCharges As DCSCustomControls.LabelDCS
+    Friend WithEvents dgvExtraCharges As System.Windows.Forms.DataGridView
+    Friend WithEvents txtECtaxable As DCSCustomControls.LabelDCS
+    Friend WithEvents txtECtax As DCSCustomControls.LabelDCS
+    Friend WithEvents txtECtotal As DCSCustomControls.LabelDCS
+    Friend WithEvents Button1 As Button
+    Friend WithEvents chkApplyFloodCess As System.Windows.Forms.CheckBox
+    Friend WithEvents txtItemCostValueWithTax As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS33 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS35 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS37 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS36 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtItemSaleValueWithTax As DCSCustomControls.LabelDCS
+    Friend WithEvents txtprofitAmountWithTax As DCSCustomControls.LabelDCS
+    Friend WithEvents txtprofitPercentageWithtax As DCSCustomControls.LabelDCS
+    Friend WithEvents PanelRateCalc As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS34 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS38 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtPvalueOfbox As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtSaleableQty As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtMyRate As DCSCustomControls.LabelDCS
+    Friend WithEvents Label4 As Label
+    Friend WithEvents btnPrintSettings As Button
+    Friend WithEvents Particulats As DataGridViewTextBoxColumn
+    Friend WithEvents Values As DataGridViewTextBoxColumn
+    Friend WithEvents btnCloseprofitPanel As Button
+    Friend WithEvents btnJsonExport As Button
+    Friend WithEvents btnJsonImport As Button
+    Friend WithEvents tlbgrid As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpItemGRid As TableLayoutPanel
+    Friend WithEvents lblBalance As DCSCustomControls.LabelDCS
+    Friend WithEvents dgvCalculation As DataGridView
+    Friend WithEvents Description As DataGridViewTextBoxColumn
+    Friend WithEvents value As DataGridViewTextBoxColumn
+    Friend WithEvents DGVItem As DataGridView
+    Friend WithEvents dgvItemMaster As DataGridView
+    Friend WithEvents FlowLayoutPanel1 As FlowLayoutPanel
+    Friend WithEvents btnHold As Button
+    Friend WithEvents btnSave As Button
+    Friend WithEvents btnPrint As Button
+    Friend WithEvents tlpDiscPer As FlowLayoutPanel
+    Friend WithEvents tlpNarration As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblNarration As DCSCustomControls.LabelDCS
+    Friend WithEvents txtNarration As DCSCustomControls.TextBoxDCS
+    Friend WithEvents TableLayoutPanelDCS11 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblDiscountPer As DCSCustomControls.LabelDCS
+    Friend WithEvents txtDiscper As DCSCustomControls.TextBoxDCS
+End Class

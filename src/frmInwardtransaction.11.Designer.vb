@@ -1,0 +1,53 @@
+Partial Class frmInwardtransaction
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tlpDiscAmount As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblDiscountAmount As DCSCustomControls.LabelDCS
+    Friend WithEvents txtDiscAmount As DCSCustomControls.TextBoxDCS
+    Friend WithEvents tlpRoundOff As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblRoundOff As DCSCustomControls.LabelDCS
+    Friend WithEvents txtRoundOff As DCSCustomControls.TextBoxDCS
+    Friend WithEvents tlpOtherExpense As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblOtherexpense As DCSCustomControls.LabelDCS
+    Friend WithEvents txtOtherExpense As DCSCustomControls.TextBoxDCS
+    Friend WithEvents tlpCashDiscount As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtCashDiscount As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblcashDiscount As DCSCustomControls.LabelDCS
+    Friend WithEvents flpItem2 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents tlpItemSearch As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtSearch As System.Windows.Forms.TextBox
+    Friend WithEvents LabelDCS3 As DCSCustomControls.LabelDCS
+    Friend WithEvents TableLayoutPanelDCS5 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblQoh As DCSCustomControls.LabelDCS
+    Friend WithEvents TableLayoutPanelDCS13 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents cmbUnit As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents LabelDCS22 As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpBatch As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents cboBatch As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents lblBatch As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpExpiry As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents dtpexpiry As DCSCustomControls.DateTimePickerDCS
+    Friend WithEvents LabelDCS21 As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpMRP As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtMRP As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS20 As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpPrate As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtrate As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS2 As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpQty As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtQty As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS1 As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpFree As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtFree As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS24 As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpRateDisc As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtRateDiscPer As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS26 As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpItemDiscPer As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtItemDiscPer As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblItemDiscPer As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpItemDiscAmt As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtItemDiscAmount As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblItemDiscAmount As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpSrate1 As DCSCustomControls.TableLayoutPanelDCS
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmInwardtransaction
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtSrate1 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblSRate1 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtSrate1Per As DCSCustomControls.TextBoxDCS
+    Friend WithEvents tlpSrate2 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtSrate2 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblSRate2 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtSrate2Per As DCSCustomControls.TextBoxDCS
+    Friend WithEvents tlpSrate3 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtSrate3 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblSRate3 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtSrate3Per As DCSCustomControls.TextBoxDCS
+    Friend WithEvents tlpSrate4 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtSrate4 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblSRate4 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtSrate4Per As DCSCustomControls.TextBoxDCS
+    Friend WithEvents tlpSrate5 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtSrate5 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblSRate5 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtSrate5Per As DCSCustomControls.TextBoxDCS
+    Friend WithEvents tlpTaxPer As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtTaxPer As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS27 As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpTaxInclusive As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents cboTaxInclusive As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents LabelDCS28 As DCSCustomControls.LabelDCS
+    Friend WithEvents TableLayoutPanelDCS21 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnFill As Button
+    Friend WithEvents TableLayoutPanelDCS30 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS8 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtNetAmount As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpBatchMode As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblbatchMode As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpItemName As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtItemName As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS25 As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpQOH As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS39 As DCSCustomControls.LabelDCS
+    Friend WithEvents lblQty As DCSCustomControls.LabelDCS
+    Friend WithEvents dgvSubMenu As DataGridView
+    Friend WithEvents tlpStockEffectiveDate As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblStockEffectivedate As DCSCustomControls.LabelDCS
+    Friend WithEvents dtpStockEffectiveDate As DateTimePicker
+    Friend WithEvents chkInTransit As CheckBox
+    Friend WithEvents TableLayoutPanelDCS12InvBs As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS40 As DCSCustomControls.LabelDCS
+    Private WithEvents bsDatePicker1 As BSDateLibrary.BsDatePicker
+    Friend WithEvents tlpEffectiveDateBs As DCSCustomControls.TableLayoutPanelDCS
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmInwardtransaction
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tlpmaintable As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents cmbMOP As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents cmbCostCentre As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents cmbTaxMode As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents btnExcel As System.Windows.Forms.Button
+    Friend WithEvents btnSearch As System.Windows.Forms.Button
+    Friend WithEvents btnNext As System.Windows.Forms.Button
+    Friend WithEvents btnPrevious As System.Windows.Forms.Button
+    Friend WithEvents cmbStaff As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents txtGSTNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents cmbStateCode As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents cmbBillType As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents Qty As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dtpVchDate As DCSCustomControls.DateTimePickerDCS
+    Friend WithEvents txtvchnoPrefix As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtVchNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtpartySearch As System.Windows.Forms.TextBox
+    Friend WithEvents txtMobileNo As System.Windows.Forms.TextBox
+    Friend WithEvents btnsettings As System.Windows.Forms.Button
+    Friend WithEvents btnPartyNew As System.Windows.Forms.Button
+    Friend WithEvents btnPartyEdit As System.Windows.Forms.Button
+    Friend WithEvents panelsearch As System.Windows.Forms.Panel
+    Friend WithEvents tlpitem As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnBatchCreate As System.Windows.Forms.Button
+    Friend WithEvents btnItemEdit As System.Windows.Forms.Button
+    Friend WithEvents btnNew As System.Windows.Forms.Button
+    Friend WithEvents btnView As System.Windows.Forms.Button
+    Friend WithEvents cboSearchType As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents lblEffectivedate As DCSCustomControls.LabelDCS
+    Friend WithEvents DtpAccountsEffectiveDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtRefNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS5 As DCSCustomControls.LabelDCS
+    Friend WithEvents Label10 As DCSCustomControls.LabelDCS
+    Friend WithEvents lblTaxmode As DCSCustomControls.LabelDCS
+    Friend WithEvents Label13 As DCSCustomControls.LabelDCS
+    Friend WithEvents Label14 As DCSCustomControls.LabelDCS
+    Friend WithEvents Label1 As DCSCustomControls.LabelDCS
+    Friend WithEvents LBLsTATE As DCSCustomControls.LabelDCS
+    Friend WithEvents lblBillType As DCSCustomControls.LabelDCS
+    Friend WithEvents lblCostcentre As DCSCustomControls.LabelDCS
+    Friend WithEvents lblSelected As DCSCustomControls.LabelDCS
+    Friend WithEvents Label3 As DCSCustomControls.LabelDCS
+    Friend WithEvents btngrid As System.Windows.Forms.Button
+    Friend WithEvents panelPrintSettings As System.Windows.Forms.Panel
+    Friend WithEvents tlpPrint As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS6 As DCSCustomControls.LabelDCS
+End Class

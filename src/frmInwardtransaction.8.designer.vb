@@ -1,0 +1,57 @@
+Partial Class frmInwardtransaction
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmbPrintScheme1 As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents LabelDCS7 As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbPrintScheme2 As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents btnTestPrint1 As System.Windows.Forms.Button
+    Friend WithEvents btnTestPrint2 As System.Windows.Forms.Button
+    Friend WithEvents btnCloseprintSettings As System.Windows.Forms.Button
+    Friend WithEvents BTNrEFRESHsUBWINDOW As System.Windows.Forms.Button
+    Friend WithEvents lblPrintSettings As DCSCustomControls.LabelDCS
+    Friend WithEvents batchDisplay As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents DGVBatch As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelDCS9 As DCSCustomControls.LabelDCS
+    Friend WithEvents btnPrintbarCode As System.Windows.Forms.Button
+    Friend WithEvents panelHold As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanelDCS1 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblSearchVchtype As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbVchtype As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents BtnAllShow As System.Windows.Forms.RadioButton
+    Friend WithEvents btnOKHold As System.Windows.Forms.Button
+    Friend WithEvents BtnCloseHold As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanelDCS6 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnNotesProcessing As System.Windows.Forms.RadioButton
+    Friend WithEvents btnOrder As System.Windows.Forms.RadioButton
+    Friend WithEvents btnQuotation As System.Windows.Forms.RadioButton
+    Friend WithEvents btntransform As System.Windows.Forms.RadioButton
+    Friend WithEvents txtSearchVchNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents dgvAccounts As System.Windows.Forms.DataGridView
+    Friend WithEvents btnAccounts As System.Windows.Forms.Button
+    Friend WithEvents DESC As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TaxPer As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Amount As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DrLID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DrLedger As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CrLID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CrLedger As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnConvert As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents panelAccounts As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnCancelledShow As System.Windows.Forms.RadioButton
+    Friend WithEvents btnholdshow As System.Windows.Forms.RadioButton
+    Friend WithEvents lblVirtuaSearch As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents lblSelectedVChIDS As DCSCustomControls.LabelDCS
+    Friend WithEvents DGVBillSearch As System.Windows.Forms.DataGridView
+    Friend WithEvents dtpFromDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtptodate As DCSCustomControls.DateTimePickerDCS
+    Friend WithEvents TableLayoutPanelDCS7 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtOrderDetails As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtDeliveryNoteDetails As DCSCustomControls.TextBoxDCS
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents panelProfit As Panel
+    Friend WithEvents tabRates As TabControl
+    Friend WithEvents Profit As TabPage
+    Friend WithEvents tlpItemProfit As DCSCustomControls.TableLayoutPanelDCS
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmItemAnalysis
+    Inherits System.Windows.Forms.Form
+
+End Class

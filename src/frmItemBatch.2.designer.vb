@@ -1,0 +1,56 @@
+Partial Class frmItemBatch
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtSRatePer2 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtSRatePer1 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents cmbPrate As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents txtMRPPer As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtSRatePer4 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtSRate4 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtSRatePer5 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtSRate5 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblPer As DCSCustomControls.LabelDCS
+    Friend WithEvents lblItemRates As DCSCustomControls.LabelDCS
+    Friend WithEvents txtSRatePer3 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblSerialNo3 As DCSCustomControls.LabelDCS
+    Friend WithEvents lblBatchCode As DCSCustomControls.LabelDCS
+    Friend WithEvents lblUnit As DCSCustomControls.LabelDCS
+    Friend WithEvents lblConversion As DCSCustomControls.LabelDCS
+    Friend WithEvents lblSerialNo1 As DCSCustomControls.LabelDCS
+    Friend WithEvents lblSerialNo2 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtBatchCode As DCSCustomControls.TextBoxDCS
+    Friend WithEvents dtpExpiry As DCSCustomControls.DateTimePickerDCS
+    Friend WithEvents lblItemCode As DCSCustomControls.LabelDCS
+    Friend WithEvents cmdSave As System.Windows.Forms.Button
+    Friend WithEvents cmbUnit As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents txtPrate As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtCrate As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtSRate1 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtSRate2 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtSRate3 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtMRP As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtSerialNo3 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtSerialNo2 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtSerielNo1 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtConversion As DCSCustomControls.TextBoxDCS
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents pnlPieceRates As Panel
+    Friend WithEvents panelbatch As Panel
+    Friend WithEvents btnBatch As Button
+    Friend WithEvents LabelDCS1 As DCSCustomControls.LabelDCS
+    Friend WithEvents cmdClose As Button
+    Friend WithEvents lblbatchMode As DCSCustomControls.LabelDCS
+    Friend WithEvents lblExpiry As DCSCustomControls.LabelDCS
+    Friend WithEvents lblSearch As DCSCustomControls.LabelDCS
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents tbpPiece As TabPage
+    Friend WithEvents tbpPacket As TabPage
+    Friend WithEvents txtPacketSrate5Per As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtPacketSrate4Per As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtPacketSrate2Per As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtPacketPer As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtPacketSrate3Per As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtPacketSrate5 As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtPacketSrate1Per As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtPacketSrate4 As DCSCustomControls.TextBoxDCS
+End Class

@@ -1,0 +1,70 @@
+Imports DCSCustomControls
+
+Partial Class frmLedger
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblBankLedger As LabelDCS
+    Friend WithEvents lblWalletLedger As LabelDCS
+    Friend WithEvents lblCouponLedger As LabelDCS
+    Friend WithEvents lblTransCommsn As LabelDCS
+    Friend WithEvents lblOpeningBalance As LabelDCS
+    Friend WithEvents lblOpType As LabelDCS
+    Friend WithEvents lblEmail As LabelDCS
+    Friend WithEvents lblMobileNumber As LabelDCS
+    Friend WithEvents lblLandPhone As LabelDCS
+    Friend WithEvents lblTaxRegnNumber As LabelDCS
+    Friend WithEvents lblTDS As LabelDCS
+    Friend WithEvents lblBirthday As LabelDCS
+    Friend WithEvents lblCustomerCard As LabelDCS
+    Friend WithEvents lblArea As LabelDCS
+    Friend WithEvents lblPriceList As LabelDCS
+    Friend WithEvents lblSMSScheme As LabelDCS
+    Friend WithEvents lblCreditDays As LabelDCS
+    Friend WithEvents lblCreditAmount As LabelDCS
+    Friend WithEvents lblDIscPerOnBill As LabelDCS
+    Friend WithEvents lblSendWelcomeSMS As LabelDCS
+    Friend WithEvents lblBankACNo As LabelDCS
+    Friend WithEvents lblUnicodename As LabelDCS
+    Friend WithEvents lblunicodeAliasename As LabelDCS
+    Friend WithEvents lblHSNCODE As LabelDCS
+    Friend WithEvents txtIGSTPer As TextBoxDCS
+    Friend WithEvents txtCGSTPer As TextBoxDCS
+    Friend WithEvents txtSGSTPer As TextBoxDCS
+    Friend WithEvents lblIGST As Label
+    Friend WithEvents lblCGST As Label
+    Friend WithEvents lblSGST As Label
+    Friend WithEvents lblTaxParameter As LabelDCS
+    Friend WithEvents cboTaxParameterType As ComboBoxDCS
+    Friend WithEvents PANELOpeningBalance As Panel
+    Friend WithEvents TableLayoutPanelDCS5 As TableLayoutPanelDCS
+    Friend WithEvents lblopenning As Label
+    Friend WithEvents btnOkOpen As Button
+    Friend WithEvents lblAmount As Label
+    Friend WithEvents lblTotalAmount As Label
+    Friend WithEvents cboHNSCODE As ComboBoxDCS
+    Friend WithEvents BtnCancel As Button
+    Friend WithEvents dgvOpening As DataGridView
+    Friend WithEvents lblDlNo As LabelDCS
+    Friend WithEvents txtDLNo As TextBoxDCS
+    Friend WithEvents lblBankNote As LabelDCS
+    Friend WithEvents lblBankIFSC As LabelDCS
+    Friend WithEvents txtBankNote As TextBoxDCS
+    Friend WithEvents txtBankIFSCCode As TextBoxDCS
+    Friend WithEvents lblWhatsApp As LabelDCS
+    Friend WithEvents txtWhatsAppNo As TextBoxDCS
+    Friend WithEvents Button3 As Button
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents CostCentre As DataGridViewComboBoxColumn
+    Friend WithEvents VchDate As DataGridViewTextBoxColumn
+    Friend WithEvents Credit As DataGridViewTextBoxColumn
+    Friend WithEvents Debit As DataGridViewTextBoxColumn
+    Friend WithEvents TableLayoutPanelDCS6 As TableLayoutPanelDCS
+    Friend WithEvents tlpLedger As TableLayoutPanelDCS
+    Friend WithEvents FlowLayoutPanel1 As FlowLayoutPanel
+    Friend WithEvents LabelDCS1 As LabelDCS
+    Friend WithEvents lblDiffOpn As LabelDCS
+    Friend WithEvents lblAdddress As LabelDCS
+    Friend WithEvents btnNewState As Button
+    Friend WithEvents btnNewArea As Button
+    Friend WithEvents lblACgroupTree As LabelDCS
+End Class

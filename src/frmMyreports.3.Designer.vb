@@ -1,0 +1,57 @@
+Partial Class frmMyreports
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tlpComputer As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents chkComputer As System.Windows.Forms.CheckBox
+    Friend WithEvents txtComputerSearch As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lstComputer As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpGstType As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents ChkGstType As System.Windows.Forms.CheckBox
+    Friend WithEvents LstGstType As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpTaxMode As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents ChkTaxmode As System.Windows.Forms.CheckBox
+    Friend WithEvents LstTaxMode As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpTaxClass As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents ChkTaxClass As System.Windows.Forms.CheckBox
+    Friend WithEvents txtTaxClassSearch As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lstTaxClass As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpUser As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents ChkUser As System.Windows.Forms.CheckBox
+    Friend WithEvents LstUser As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpProductType As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents ChkProductType As System.Windows.Forms.CheckBox
+    Friend WithEvents txtProductTypeSearch As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LstProductType As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpProductGroup As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents ChkProductGroup As System.Windows.Forms.CheckBox
+    Friend WithEvents txtProductGroupSearch As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LstProductgroup As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpBillType As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents chkBillType As System.Windows.Forms.CheckBox
+    Friend WithEvents LstBillType As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpPriceList As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents chkPricelist As System.Windows.Forms.CheckBox
+    Friend WithEvents lstPriceList As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpManufacturer As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents Chkmanufacturer As System.Windows.Forms.CheckBox
+    Friend WithEvents txtManufacturerSearch As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LstManufacturer As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpCategory As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents ChkCategory As System.Windows.Forms.CheckBox
+    Friend WithEvents txtCategorySearch As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LstCategory As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpSalesStaff As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents ChkSalesStaff As System.Windows.Forms.CheckBox
+    Friend WithEvents LstSalesStaff As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpAgent As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents ChkAgent As System.Windows.Forms.CheckBox
+    Friend WithEvents lstAgent As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpMOP As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents ChkMOP As System.Windows.Forms.CheckBox
+    Friend WithEvents LstMOP As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpAccountGroup As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents chkAccountGroup As System.Windows.Forms.CheckBox
+    Friend WithEvents LstAccountGroup As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tlpItem As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblItem As DCSCustomControls.LabelDCS
+End Class

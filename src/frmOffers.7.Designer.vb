@@ -1,0 +1,74 @@
+Partial Class frmOffers
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TableLayoutPanelDCS1 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents dtpto As DCSCustomControls.DateTimePickerDCS
+    Friend WithEvents LabelDCS3 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtOfferName As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS1 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS2 As DCSCustomControls.LabelDCS
+    Friend WithEvents dtpFrom As DCSCustomControls.DateTimePickerDCS
+    Friend WithEvents TableLayoutPanel2 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnEdit As System.Windows.Forms.Button
+    Friend WithEvents btnSearch As System.Windows.Forms.Button
+
+    Friend WithEvents btnNext As System.Windows.Forms.Button
+    Friend WithEvents btnPrevious As System.Windows.Forms.Button
+    Friend WithEvents btnsettings As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanelDCS4 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents cmdClose As System.Windows.Forms.Button
+    Friend WithEvents LabelDCS16 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtvchNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS17 As DCSCustomControls.LabelDCS
+    Friend WithEvents lstCostCentre As DCSCustomControls.CheckedListBoxDCS
+    Friend WithEvents tgsActive As System.Windows.Forms.CheckBox
+    Friend WithEvents panelsearch As System.Windows.Forms.Panel
+    Friend WithEvents tlpitem As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents Label3 As DCSCustomControls.LabelDCS
+    Friend WithEvents dgvSubMenu As System.Windows.Forms.DataGridView
+    Friend WithEvents btnBatchCreate As System.Windows.Forms.Button
+    Friend WithEvents btnItemEdit As System.Windows.Forms.Button
+    Friend WithEvents btnNew As System.Windows.Forms.Button
+    Friend WithEvents btnView As System.Windows.Forms.Button
+    Friend WithEvents lblSelected As DCSCustomControls.LabelDCS
+    Friend WithEvents cboSearchType As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents BTNrEFRESHsUBWINDOW As System.Windows.Forms.Button
+    Friend WithEvents btnPrintbarCode As System.Windows.Forms.Button
+    Friend WithEvents lblVirtuaSearch As System.Windows.Forms.Label
+
+    Friend WithEvents PanelBoundaries As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents TabBoundary As System.Windows.Forms.TabControl
+    Friend WithEvents TimeBoundaries As System.Windows.Forms.TabPage
+    Friend WithEvents DayBoundaries As System.Windows.Forms.TabPage
+    Friend WithEvents LabelDCS22 As DCSCustomControls.LabelDCS
+    Friend WithEvents dtpBoundaryToTime As DCSCustomControls.DateTimePickerDCS
+    Friend WithEvents dtpBoundaryFromTime As DCSCustomControls.DateTimePickerDCS
+    Friend WithEvents LabelDCS24 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS23 As DCSCustomControls.LabelDCS
+    Friend WithEvents Tlpdayboundary As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS37 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS25 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS26 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS27 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS28 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS29 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS30 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS31 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS32 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS33 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS34 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS35 As DCSCustomControls.LabelDCS
+    Friend WithEvents chkWeek1Sunday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSetTimeBoundary As System.Windows.Forms.CheckBox
+    Friend WithEvents btnBoundary As System.Windows.Forms.Button
+    Friend WithEvents IBizERPDemo36DataSet1 As InventoryBiz.IBizERPDemo36DataSet
+    Friend WithEvents chkWeek1Monday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkWeek2Sunday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkWeek3Sunday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkWeek4Sunday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkWeek5Sunday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkWeek2Monday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkWeek3Monday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkWeek4Monday As System.Windows.Forms.CheckBox
+End Class

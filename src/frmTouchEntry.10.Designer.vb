@@ -1,0 +1,55 @@
+Partial Class frmTouchEntry
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblSettingsCaption As DCSCustomControls.LabelDCS
+    Friend WithEvents flpBottom As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents tlpMOP As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpDiscPer As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpDiscAmt As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpOtherExp As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpCAshDiscount As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpRoundOff As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblOffer As DCSCustomControls.LabelDCS
+    Friend WithEvents flpButtons As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents TableLayoutPanel6 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnItemSearch As System.Windows.Forms.Button
+    Friend WithEvents btnBatchCode As System.Windows.Forms.RadioButton
+    Friend WithEvents FlowLayoutPanel3 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents windowFrame As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents dgvItem As System.Windows.Forms.DataGridView
+    Friend WithEvents WindowClose As System.Windows.Forms.Button
+    Friend WithEvents txtGiftVoucherNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents tlpGiftVoucher As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtGvDiscount As DCSCustomControls.LabelDCS
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lblQty As System.Windows.Forms.Label
+    Friend WithEvents flpMOP As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents OptCredit As System.Windows.Forms.RadioButton
+    Friend WithEvents optMixed As System.Windows.Forms.RadioButton
+    Friend WithEvents optCash As System.Windows.Forms.RadioButton
+    Friend WithEvents TabControl1 As TabControlWithoutHeader.Dotnetrix.Samples.VB.TabControl
+    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents TabPage5 As TabPage
+    Friend WithEvents Label8 As Label
+    Friend WithEvents TabPage6 As TabPage
+    Friend WithEvents Label9 As Label
+    Friend WithEvents txtSearch As System.Windows.Forms.TextBox
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents mecaption As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpNarration As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtNarration As DCSCustomControls.TextBoxDCS
+    Friend WithEvents optCard As System.Windows.Forms.RadioButton
+    Friend WithEvents optCounter As System.Windows.Forms.RadioButton
+    Friend WithEvents lblActiveSearh As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS9 As DCSCustomControls.LabelDCS
+    Friend WithEvents lblMobile As DCSCustomControls.LabelDCS
+    Friend WithEvents txtMobileNo As TextBox
+    Friend WithEvents btnPartyCreation As Button
+    Friend WithEvents btnCustomerProfile As Button
+    Friend WithEvents btnF12 As Button
+    Friend WithEvents btnSMS As Button
+End Class

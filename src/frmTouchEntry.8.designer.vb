@@ -1,0 +1,63 @@
+Partial Class frmTouchEntry
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TableLayoutPanelDCS7 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtpartyName As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblPartyCaption As DCSCustomControls.LabelDCS
+    Friend WithEvents txtpartyAddress As DCSCustomControls.TextBoxDCS
+    Friend WithEvents cmbStateCode As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents txtEmail As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblPartyName As DCSCustomControls.LabelDCS
+    Friend WithEvents lblPartyAddress As DCSCustomControls.LabelDCS
+    Friend WithEvents lblState As DCSCustomControls.LabelDCS
+    Friend WithEvents lblEmail As DCSCustomControls.LabelDCS
+    Friend WithEvents lblGstNO As DCSCustomControls.LabelDCS
+    Friend WithEvents txtGSTNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents btnFill As System.Windows.Forms.Button
+    Friend WithEvents txtItemName As DCSCustomControls.LabelDCS
+    Friend WithEvents txtRate As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtItemDiscPer As DCSCustomControls.TextBoxDCS
+    Friend WithEvents TXTqTY As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtItemDiscAmount As DCSCustomControls.TextBoxDCS
+    Friend WithEvents btnCloseParty As System.Windows.Forms.Button
+    Friend WithEvents btnPartyEdit As System.Windows.Forms.Button
+    Friend WithEvents batchDisplay As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents DGVBatch As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelDCS1 As DCSCustomControls.LabelDCS
+    Friend WithEvents btnOSK As System.Windows.Forms.PictureBox
+    Friend WithEvents txtSearchItem As DCSCustomControls.TextBoxDCS
+    Friend WithEvents cboSearchType As System.Windows.Forms.ComboBox
+    Friend WithEvents btnRefreshSubWindow As System.Windows.Forms.Button
+    Friend WithEvents btnCloseSearchpanel As System.Windows.Forms.Button
+    Friend WithEvents lbltax As DCSCustomControls.LabelDCS
+    Friend WithEvents lbltaxable As DCSCustomControls.LabelDCS
+    Friend WithEvents lblGross As DCSCustomControls.LabelDCS
+    Friend WithEvents lblNet As DCSCustomControls.LabelDCS
+    Friend WithEvents mainPanel As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlbgrid As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tbpcalculation As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpNumericPad As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnprintSettings As System.Windows.Forms.Button
+    Friend WithEvents btnMyreport As System.Windows.Forms.Button
+    Friend WithEvents panelPrintSettings As System.Windows.Forms.Panel
+    Friend WithEvents tlpPrint As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS6 As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbPrintScheme1 As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents LabelDCS7 As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbPrintScheme2 As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents btnTestPrint1 As System.Windows.Forms.Button
+    Friend WithEvents btnTestPrint2 As System.Windows.Forms.Button
+    Friend WithEvents btnCloseprintSettings As System.Windows.Forms.Button
+    Friend WithEvents Label1 As DCSCustomControls.LabelDCS
+    Friend WithEvents Label2 As DCSCustomControls.LabelDCS
+    Friend WithEvents Label4 As DCSCustomControls.LabelDCS
+    Friend WithEvents Label5 As DCSCustomControls.LabelDCS
+    Friend WithEvents lblPrintSettings As DCSCustomControls.LabelDCS
+    Friend WithEvents btnExcel As System.Windows.Forms.Button
+
+    Friend WithEvents panelHold As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanelDCS8 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblSearchVchtype As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbVchtype As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents BtnAllShow As System.Windows.Forms.RadioButton
+End Class

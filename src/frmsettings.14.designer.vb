@@ -1,0 +1,70 @@
+Imports DCSCustomControls
+
+Partial Class frmsettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TableLayoutPanel14 As TableLayoutPanelDCS
+    Friend WithEvents cmbDefaultDatePeriodForSearch As ComboBox
+    Friend WithEvents LabelDCS18 As LabelDCS
+    Friend WithEvents cmbDefaultDatePeriodForReport As ComboBox
+    Friend WithEvents lblDefaultDatePeriodForReport As LabelDCS
+    Friend WithEvents tbAesthetics As TabPage
+    Friend WithEvents TableLayoutPanel15 As TableLayoutPanelDCS
+    Friend WithEvents lblFontName As LabelDCS
+    Friend WithEvents lblwindowBlackColor As LabelDCS
+    Friend WithEvents lblFontSize As LabelDCS
+    Friend WithEvents txtFontSize As LabelDCS
+    Friend WithEvents txtFontName As LabelDCS
+    Friend WithEvents BtnFont As Button
+    Friend WithEvents lblWindowFontColor As LabelDCS
+    Friend WithEvents lblContrastBackColor As LabelDCS
+    Friend WithEvents lblContrastFontColor As LabelDCS
+    Friend WithEvents lblTitleBarColor As LabelDCS
+    Friend WithEvents lblFocusForeColor As LabelDCS
+    Friend WithEvents lblfocusBackColor As LabelDCS
+    Friend WithEvents lblButtonHover As LabelDCS
+    Friend WithEvents LinkLabel1 As LinkLabel
+    Friend WithEvents tbEMail As TabPage
+    Friend WithEvents TableLayoutPanel12 As TableLayoutPanelDCS
+    Friend WithEvents lblEmailIDPWD As LabelDCS
+    Friend WithEvents lblEmailID As LabelDCS
+    Friend WithEvents lblPassword As LabelDCS
+    Friend WithEvents txtEmailIDToSentMaills As TextBoxDCS
+    Friend WithEvents txtPasswordofEmail As TextBoxDCS
+    Friend WithEvents lblSignature As LabelDCS
+    Friend WithEvents lblBody As LabelDCS
+    Friend WithEvents txtAPIClientID As TextBoxDCS
+    Friend WithEvents LabelDCS2 As LabelDCS
+    Friend WithEvents txtSecretKey As TextBoxDCS
+    Friend WithEvents linkYOutube As LinkLabel
+    Friend WithEvents LabelDCS3 As LabelDCS
+    Friend WithEvents tbBackup As TabPage
+    Friend WithEvents TableLayoutPanelDCS2 As TableLayoutPanelDCS
+    Friend WithEvents chkAutobackup As CheckBox
+    Friend WithEvents LabelDCS11 As LabelDCS
+    Friend WithEvents cboBackupInterval As ComboBoxDCS
+    Friend WithEvents LabelDCS12 As LabelDCS
+    Friend WithEvents LabelDCS13 As LabelDCS
+    Friend WithEvents LabelDCS14 As LabelDCS
+    Friend WithEvents LabelDCS15 As LabelDCS
+    Friend WithEvents txtBackupPath1 As TextBoxDCS
+    Friend WithEvents txtBackupPath2 As TextBoxDCS
+    Friend WithEvents txtBackupPath3 As TextBoxDCS
+    Friend WithEvents txtBackupPath4 As TextBoxDCS
+    Friend WithEvents btnbrowsebackup1 As Button
+    Friend WithEvents btnbrowsebackup2 As Button
+    Friend WithEvents btnbrowsebackup3 As Button
+    Friend WithEvents btnbrowsebackup4 As Button
+    Friend WithEvents tbEinvoice As TabPage
+    Friend WithEvents TableLayoutPanelDCS12 As TableLayoutPanelDCS
+    Friend WithEvents LinkLabel2 As LinkLabel
+    Friend WithEvents txtgspapppwd As TextBoxDCS
+    Friend WithEvents txtgspappid As TextBoxDCS
+    Friend WithEvents LabelDCS37 As LabelDCS
+    Friend WithEvents LabelDCS38 As LabelDCS
+    Friend WithEvents LabelDCS39 As LabelDCS
+    Friend WithEvents txteinvoiceusername As TextBoxDCS
+    Friend WithEvents txteinvoicecredentials As TextBoxDCS
+    Friend WithEvents TxtEinvoiceUrl As TextBoxDCS
+    Friend WithEvents LabelDCS40 As LabelDCS
+End Class

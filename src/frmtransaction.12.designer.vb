@@ -1,0 +1,66 @@
+Partial Class frmtransaction
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblEcCharges As DCSCustomControls.LabelDCS
+    Friend WithEvents dgvExtraCharges As System.Windows.Forms.DataGridView
+    Friend WithEvents txtECtaxable As DCSCustomControls.LabelDCS
+    Friend WithEvents txtECtax As DCSCustomControls.LabelDCS
+    Friend WithEvents txtECtotal As DCSCustomControls.LabelDCS
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
+
+    Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Windowframe As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanelBSVdate As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpPaymentMode As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpTaxMode As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpPricelist As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpCostCentre As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpAgent As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpParty As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpMobileNo As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlptaxNo As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpBillTYpe As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpStaff As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpEffectiveDate As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpRefNo As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpTime As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpStateCode As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpEmail As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpDestCostCentre As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpCustomerPoints As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpPartyname As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents btnConvert As System.Windows.Forms.Button
+    Friend WithEvents btnShrink As System.Windows.Forms.Button
+    Friend WithEvents flpBottom As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents tlpNarration As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpDiscountPer As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpDiscAmt As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpRoundOff As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpOtherExpense As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tlpCashDiscount As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label4 As Label
+    Friend WithEvents LabelDCS19 As DCSCustomControls.LabelDCS
+    Friend WithEvents flpItem1 As FlowLayoutPanel
+    Friend WithEvents tlpItemSearch As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents TableLayoutPanelDCS4 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents TableLayoutPanelDCS5 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpItemrate As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpItemDiscPer As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpItemDiscAmt As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpNetAmt As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpBtnFill As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpItemName As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpFRee As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlprateDiscPer As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS24 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS25 As DCSCustomControls.LabelDCS
+    Friend WithEvents flpItem2 As FlowLayoutPanel
+    Friend WithEvents lblLedgerBalance As DCSCustomControls.LabelDCS
+    Friend WithEvents btnOrderAssist As Button
+    Friend WithEvents PanelSettings As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS26 As DCSCustomControls.LabelDCS
+    Friend WithEvents btnpanelSettingcClose As Button
+    Friend WithEvents btnVchtype As Button
+    Friend WithEvents tlpGiftVoucher As DCSCustomControls.TableLayoutPanelDCS
+End Class
