@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports System.Windows.Forms.MessageBoxIcon
 Imports System.IO
 Imports System.ComponentModel
 Imports BSDateLibrary

@@ -168,7 +168,7 @@ Partial Public Class frmInwardtransaction
     ''' The format argument is not used; the number of decimals always comes from DCSApp.Gdecimal.
     ''' With Gdecimal 2, a value of 3.5 gives "3.50".
     ''' </summary>
-    Function FormatAmt(ByVal myValue As Double, ByVal MyFormat As String) As String
+    Function FormatAmt(ByVal myValue As Double, Optional ByVal MyFormat As String = "#0.00") As String
         Try
             FormatAmt = Format(Val(myValue), "f" & DCSApp.Gdecimal & "")
         Catch ex As Exception

@@ -10,7 +10,6 @@ Partial Public Class frmInwardtransaction
     ''' These are column indexes in DGVItem that the tax split reads. If the grid columns are
     ''' reordered, these must be moved with them.
     ''' </summary>
-    Const ctaxable = 29, ctaxPer = 30, ctax = 31, cIGST = 32, cSGST = 33, cCGST = 34
 
     ''' <summary>
     ''' Builds the printable outstanding-balance block for the customer in txtMobileNo.Tag. A Tag of

@@ -73,7 +73,6 @@ Partial Public Class frmInwardtransaction
     Const cSRate1Per = 18
     Const cSRate1 = 19
     Const cSRate2Per = 20
-    Const ctaxable = 29
     Const cGrossValueAfterRateDiscount = 41
     Const cNonTaxable = 42
     Const cFloodCessAmt = 45

@@ -198,7 +198,7 @@ Partial Public Class frmReceiptGST
 
         Return New ReportParameter(Name, Value)
     End Function
-    Public Function FormatAmt(myValue As Double, MyFormat As String) As String
+    Public Function FormatAmt(myValue As Double, Optional MyFormat As String = "#0.00") As String
         Dim myAmount As String
 
         Try

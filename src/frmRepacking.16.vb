@@ -11,7 +11,6 @@ Partial Public Class frmRepacking
     ''' Holds 38, the Windows Forms key code for Up arrow. It is paired with 40, the key code for
     ''' Down arrow, in the search handlers.
     ''' </summary>
-    Const cCoolie As Int32 = 38
 
     ''' <summary>
     ''' Reads messaging settings for one voucher type. Only the first matching row is used. When

@@ -11,8 +11,6 @@ Partial Public Class frmRepacking
     ''' <summary>
     ''' Grid column indexes for the purchase rate and cost rate cells.
     ''' </summary>
-    Const cPrate As Int32 = 30
-    Const cCrate As Int32 = 31
 
 
     ''' <summary>

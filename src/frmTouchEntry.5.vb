@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Imports System.Math
-Imports System.Threading.ThreadState
 Imports System.Threading.Thread
 Imports System.Data.OleDb
 Imports System.Data.SqlClient

@@ -4,7 +4,6 @@ Partial Public Class frmTouchEntry
     ''' <summary>
     ''' Column index in dgvItem that holds the offer details.
     ''' </summary>
-    Const cStrOfferDetails As Int32 = 39
 
     Private Sub DGVItem_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvItem.CellClick
         Try

@@ -2,7 +2,6 @@ Imports InventoryBiz.mdlVouchertype
 Partial Public Class frmtransaction
     Inherits System.Windows.Forms.Form
 
-    Private Property Hold As String
 
 #Region "BILLSEARCH"
 

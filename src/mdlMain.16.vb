@@ -7,7 +7,7 @@ Partial Module mdlMain
     ''' the window is closed again. Exceptions from the steps inside are shown in a message box
     ''' rather than passed to the caller.
     ''' </summary>
-    Function LoadForm(ByVal FormName As String, ByVal EditMode As Boolean, ByVal refID As Long, Optional ByVal blnSupressUserPermission As Boolean = False, Optional ByVal VchtypeID As Long = 0, Optional ByVal ParentVchTypeID As Long = 0, Optional ByVal BlnOpenIndividual As Boolean = False, Optional ByVal blnNoStartTrans As Boolean = False, Optional ByVal Passingform As Form = Nothing,
+    Function LoadForm(ByVal FormName As String, Optional ByVal EditMode As Boolean = False, Optional ByVal refID As Long = 0, Optional ByVal blnSupressUserPermission As Boolean = False, Optional ByVal VchtypeID As Long = 0, Optional ByVal ParentVchTypeID As Long = 0, Optional ByVal BlnOpenIndividual As Boolean = False, Optional ByVal blnNoStartTrans As Boolean = False, Optional ByVal Passingform As Form = Nothing,
                       Optional loadtomemoryOnly As Boolean = False,
                       Optional ByVal trans As clstransactionStockJournal = Nothing,
                       Optional ByRef strImportResult As String = "", Optional ReportFromDate As DateTime = Nothing, Optional ReportToDate As DateTime = Nothing, Optional AnalysisOpenFromWindow As String = "", Optional CCID As Integer = 0, Optional BatchUnique As String = "") As Boolean
@@ -191,7 +191,7 @@ Partial Module mdlMain
 
                     Case "CURRENCY"
 
-                        Dim frm As New frmCurrencyConversion
+                        Dim frm As New frmCurrency
 
                         frm.MdiParent = frmMDIParent
                         DockChildForm(frm, "")

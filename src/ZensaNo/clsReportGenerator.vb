@@ -1,5 +1,4 @@
 Imports InventoryBiz
-Namespace Global.ZensaNo
 Public Class clsReportGenerator
     Public CompanyName As String
     Public CompanyAddress As String
@@ -751,4 +750,3 @@ Public Class clsReportGenerator
         End Sub
     End Class
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports InventoryBiz
-Namespace Global.ZensaNo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMDIParent
     Inherits System.Windows.Forms.Form
@@ -512,4 +511,3 @@ Partial Class frmMDIParent
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
 
 End Class
-End Namespace

@@ -1,7 +1,6 @@
 Imports InventoryBiz
 Imports System.Deployment
 Imports System.Windows.Forms
-Namespace Global.ZensaNo
 ''' <summary>
 ''' Main MDI window. It keeps frmExplorer open as its standing child and builds all menus after
 ''' Masters at run time.
@@ -1168,4 +1167,3 @@ Public Class frmMDIParent
 
     End Sub
 End Class
-End Namespace

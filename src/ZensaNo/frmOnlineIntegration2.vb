@@ -5,19 +5,10 @@ Imports BarcodeFree
 Imports System.ComponentModel
 Imports System.Data.SqlClient
 
-Namespace Global.ZensaNo
 Partial Public Class frmOnlineIntegration2
     Inherits System.Windows.Forms.Form
 
-    Private MblnWorking As Boolean
 
-    Friend WithEvents txtURI As DCSCustomControls.TextBoxDCS
-    Friend WithEvents txtAdminPanel As DCSCustomControls.TextBoxDCS
-    Friend WithEvents txtProductPanelURL As DCSCustomControls.TextBoxDCS
-    Friend WithEvents cbocostCentre As DCSCustomControls.ComboBoxDCS
-    Friend WithEvents lnkWebsite As System.Windows.Forms.LinkLabel
-    Friend WithEvents lnkAdminPanel As System.Windows.Forms.LinkLabel
-    Friend WithEvents txtLog As System.Windows.Forms.TextBox
 
     ''' <summary>
     ''' Turns one web order into a held sales invoice with its lines, marks the order processed and
@@ -298,4 +289,3 @@ FROM            dbo.tblItemMaster INNER JOIN
 
 
 End Class
-End Namespace

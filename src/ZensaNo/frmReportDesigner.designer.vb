@@ -1,5 +1,4 @@
 Imports InventoryBiz
-Namespace Global.ZensaNo
 Partial Class frmReportDesigner
     Inherits System.Windows.Forms.Form
 
@@ -450,16 +449,4 @@ Partial Class frmReportDesigner
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents mnuDesigner As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuSave As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents pnlProperties As ReportPanelDCS
-    Friend WithEvents tab As System.Windows.Forms.TabControl
-    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
-    Friend WithEvents chkHeader As DCSCustomControls.CheckedListBoxDCS
-    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
-    Friend WithEvents chkFields As DCSCustomControls.CheckedListBoxDCS
-    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
-    Friend WithEvents chkTotalFields As DCSCustomControls.CheckedListBoxDCS
 End Class
-End Namespace

@@ -1,12 +1,7 @@
 Imports InventoryBiz
-Namespace Global.ZensaNo
 Partial Public Class frmReportDesigner
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents dgvSettings As System.Windows.Forms.DataGridView
-    Friend WithEvents pnlMain As System.Windows.Forms.Panel
-    Friend WithEvents pnlPageFooter As ReportPanelDCS
-    Friend WithEvents txtPoweredBy As ReportTextBoxDCS
 
     Private Sub pnlBody_SizeChanged(sender As Object, e As System.EventArgs) Handles pnlBody.SizeChanged
         AlignPanels()
@@ -92,7 +87,6 @@ Partial Public Class frmReportDesigner
         End Try
     End Sub
 
-    Private WithEvents txtNumeric As DataGridViewTextBoxEditingControl
 
     Private Sub txtNumeric_Leave(sender As Object, e As System.EventArgs) Handles txtNumeric.Leave
         Dim iRow As Double
@@ -180,4 +174,3 @@ Partial Public Class frmReportDesigner
     End Sub
 
 End Class
-End Namespace

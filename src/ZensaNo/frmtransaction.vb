@@ -1,5 +1,4 @@
 Imports InventoryBiz
-Namespace Global.ZensaNo
 Partial Public Class frmtransaction
    Inherits System.Windows.Forms.Form
 
@@ -268,4 +267,3 @@ Partial Public Class frmtransaction
 
 
 End Class
-End Namespace
