@@ -1,3 +1,4 @@
+Imports LinkIDs = InventoryBiz.frmtransaction.LinkIDs
 Imports ToggleSwitch
 Imports System.ComponentModel
 Imports MessagingToolkit.Barcode

@@ -283,9 +283,9 @@ Public Class frmEditWindow
                     addchildformtopanel(frmVouchertype)
                     frmVouchertype.Loadwindow(False, 0)
                 Case UCase("Currency")
-                    addchildformtopanel(frmCurrencyConversion)
-                    frmCurrencyConversion.loadwindow(False, 0)
-                    ' Both currency forms are loaded, but only frmCurrencyConversion is placed in
+                    addchildformtopanel(frmCurrency)
+                    frmCurrency.Loadwindow(False, 0)
+                    ' Both currency forms are loaded, but only frmCurrency is placed in
                     ' the panel.
                     FrmCurrencyExchage.Loadwindow(False, 0)
                 Case UCase("MessagingMaster")

@@ -1,3 +1,4 @@
+Imports LinkIDs = InventoryBiz.frmtransaction.LinkIDs
 Imports System.Data.SqlClient
 Imports System.ComponentModel
 Imports System.Drawing.Printing

@@ -70,6 +70,7 @@ Partial Module mdlMain
         Dim CurrencyExchange As Boolean
         Dim MultiUser As Boolean
         Dim Estorebiz As Boolean
+        Dim MobileAppNexeraConnect As Boolean
     End Structure
     ''' <summary>
     ''' This is a value type, so assigning it copies the fields. Pricelist and RegDll are
@@ -77,6 +78,9 @@ Partial Module mdlMain
     ''' </summary>
     Public Structure MyApplication
         Dim SERVERNAME As String
+        Dim CsViewType As enumCsViewType
+        Dim KeralabizAuthorizationToken As String
+        Dim KeralabizUserID As String
         Dim jsonGlobalFileName As String
         Dim VersionNumber As String
         Dim blnoptimiseforheavyDB As Boolean

@@ -111,4 +111,6 @@ Namespace EInvoice
 
 #End Region
 
+    Public Class EInvoiceSignedJSON : Inherits clsEInvoiceAPI.EInvoiceSignedJSON : End Class
+
 End Namespace

@@ -140,4 +140,10 @@ Namespace clsEInvoiceAPI
         Public Property scope As String
         Public Property jti As String
     End Class
+    ' The invoice parts are those of namespace EInvoice (NIC schema), so both namespaces send the same JSON.
+    Public Class TranDtls : Inherits EInvoice.TranDtls : End Class
+    Public Class DocDtls : Inherits EInvoice.DocDtls : End Class
+    Public Class SellerDtls : Inherits EInvoice.SellerDtls : End Class
+    Public Class BuyerDtls : Inherits EInvoice.BuyerDtls : End Class
+    Public Class ItemList : Inherits EInvoice.ItemList : End Class
 End Namespace

@@ -1,0 +1,46 @@
+Namespace My
+    ' The following events are available for MyApplication:
+    ' Startup: Raised when the application starts, before the startup form is created.
+    ' Shutdown: Raised after all application forms are closed.  This event is not raised if the application terminates abnormally.
+    ' UnhandledException: Raised if the application encounters an unhandled exception.
+    ' StartupNextInstance: Raised when launching a single-instance application and the application is already active.
+    ' NetworkAvailabilityChanged: Raised when the network connection is connected or disconnected.
+    Partial Friend Class MyApplication
+
+        ''' <summary>
+        ''' The start before the main window: splash, SQL login check, settings, server and company
+        ''' (frmServerName, which also runs ProcessRegistration for the chosen company), then the
+        ''' login (frmlogin: user, SetFeatures, inittblvchtype and the menus). Closing either window
+        ''' without a choice ends the program. OnCreateMainForm then opens frmMDIParent.
+        ''' </summary>
+        Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
+            Try
+                frmSplash.Show()
+                Application.DoEvents()
+
+                frmSplash.lblStatus.Text = "Connecting to " & My.Settings.SQLServerName
+                Application.DoEvents()
+                ConnectSQl()
+
+                frmSplash.lblStatus.Text = "Reading settings"
+                Application.DoEvents()
+                GetAllAppSettingsFromFile()
+                DCSApp.StrComputerName = My.Computer.Name
+                DCSApp.Strlanguage = "English"
+                frmSplash.Close()
+
+                If frmServerName.ShowDialog() <> DialogResult.OK Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
+                If frmlogin.ShowDialog() <> DialogResult.OK Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, My.Settings.MainProductName)
+                e.Cancel = True
+            End Try
+        End Sub
+    End Class
+End Namespace
