@@ -38,7 +38,7 @@ Partial Public Class frmBatchShifting
                 RoundOffAmount = Format(Amount, FmtRe)
             Case 1
                 rem2 = (Val(Amount) - Int(Val(Amount))) * 10 ^ DecPlc
-                aqty = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                aqty = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
                 If rem2 = 0 Then Return Amount
                 If Not mdlMain.DCSApp.BlnMiddleEastCurrency Then
                     If MinRndLimit < 1 Then
@@ -77,7 +77,7 @@ Partial Public Class frmBatchShifting
                 ' The tiny fraction gives whole amounts a point, so the integer part can be cut
                 ' from the text on the next line.
                 If rem2 = 0 Then Amount = Amount & ".0000000001"
-                aqty = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                aqty = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
                 Dim aqtydivR As String
                 If MinRndLimit > 1 Then
                     aqtydivR = Format((Amount / MinRndLimit), FmtRe)
@@ -101,7 +101,7 @@ Partial Public Class frmBatchShifting
             Case 3
                 rem2 = (Val(Amount) - Int(Val(Amount))) * 10 ^ DecPlc
                 If rem2 = 0 Then Amount = Amount & ".0000000001"
-                aqty = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                aqty = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
                 ' Takes the added fraction back off once the integer part has been cut.
                 If rem2 = 0 Then Amount = Amount - (1 / 10 ^ 10)
                 Dim aqtydiv As String

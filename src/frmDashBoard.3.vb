@@ -114,14 +114,14 @@ Partial Public Class frmDashBoard
                     ' The start date is seven days back and BETWEEN includes both ends, so the
                     ' period covers 8 calendar days. The 15 and 30 day cases follow the same
                     ' pattern.
-                    mfromdate = DateAdd(DateInterval.Day, -7, Format(DCSApp.AppDate, "dd-MMM-yyyy"))
+                    mfromdate = DateAdd(DateInterval.Day, -7, CDate(Format(DCSApp.AppDate, "dd-MMM-yyyy")))
                     MTodate = Format(DCSApp.AppDate, "dd-MMM-yyyy")
                 Case 2
-                    mfromdate = DateAdd(DateInterval.Day, -15, Format(DCSApp.AppDate, "dd-MMM-yyyy"))
+                    mfromdate = DateAdd(DateInterval.Day, -15, CDate(Format(DCSApp.AppDate, "dd-MMM-yyyy")))
                     MTodate = Format(DCSApp.AppDate, "dd-MMM-yyyy")
                     lbldate.Text = "Last 15 Days DashBoard "
                 Case 3
-                    mfromdate = DateAdd(DateInterval.Day, -30, Format(DCSApp.AppDate, "dd-MMM-yyyy"))
+                    mfromdate = DateAdd(DateInterval.Day, -30, CDate(Format(DCSApp.AppDate, "dd-MMM-yyyy")))
                     MTodate = Format(DCSApp.AppDate, "dd-MMM-yyyy")
                     lbldate.Text = "Last 30 Days DashBoard "
             End Select

@@ -54,7 +54,7 @@ Partial Public Class frmInwardtransaction
             Case 1
                 'NORMAL
                 Rnd_Value = (Val(Amount) - Int(Val(Amount))) * 10 ^ DecPlc
-                dblCurFrc = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                dblCurFrc = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
 
                 If Rnd_Value = 0 Then
                     RoundOffAmount = Amount
@@ -116,7 +116,7 @@ Partial Public Class frmInwardtransaction
                 ' A whole amount gets a tiny fraction appended so that the "." search on the next
                 ' line finds a decimal point.
                 If Rnd_Value = 0 Then Amount = Amount & ".0000000001"
-                dblCurFrc = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                dblCurFrc = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
                 If MinRndLimit > 1 Then
                     FracRnd = Format(Amount / MinRndLimit, StrFormatString)
                     ' The remainder is 1 or more, so the amount rounds up to the next multiple.
@@ -143,7 +143,7 @@ Partial Public Class frmInwardtransaction
                 ''Rnd_Value = Amount - Int(Amount)
                 Rnd_Value = CInt((Val(Amount) - Int(Val(Amount))) * 10 ^ DecPlc)
                 If Rnd_Value = 0 Then Amount = Amount & ".0000000001"
-                dblCurFrc = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                dblCurFrc = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
                 ' The tiny fraction is needed only for the text split above, so it is removed
                 ' before any arithmetic.
                 If Rnd_Value = 0 Then Amount = Amount - 0.0000000001

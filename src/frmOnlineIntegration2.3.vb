@@ -414,7 +414,7 @@ GROUP BY dbo.tblItemMaster.ItemID, dbo.tblItemMaster.ItemCode, dbo.tblItemMaster
             Dim uri As Uri = New Uri(txtURI.Text.Replace("<REQUESTKEY>", REQUESTKEY))
 
             Dim APIURL As String = txtURI.Text.Replace("<REQUESTKEY>", REQUESTKEY)
-            Dim jsonData As Byte() = Text.Encoding.UTF8.GetBytes("")
+            Dim jsonData As Byte() = System.Text.Encoding.UTF8.GetBytes("")
             Dim response As String = getresponse(APIURL)
             txtLog.Text += vbCrLf + APIURL + " " + response
             Return response
@@ -436,7 +436,7 @@ GROUP BY dbo.tblItemMaster.ItemID, dbo.tblItemMaster.ItemCode, dbo.tblItemMaster
             If REQJSONSTRING.Substring(0, 1) = "[" Then
                 REQJSONSTRING = REQJSONSTRING.Substring(1, REQJSONSTRING.Length - 2)
             End If
-            Dim jsonData As Byte() = Text.Encoding.UTF8.GetBytes(REQJSONSTRING)
+            Dim jsonData As Byte() = System.Text.Encoding.UTF8.GetBytes(REQJSONSTRING)
             Dim response As String = SendRequest(uri, jsonData, "application/json", "POST")
             txtLog.Text += vbCrLf + uri.ToString + " " + REQJSONSTRING + vbCrLf + " REPONSE" + vbCrLf + response
             Return response

@@ -194,6 +194,7 @@ Public Class frmPrintDesigner
             colAlign.Items.AddRange("Left", "Right", "Center")
             dgvFields.Columns.Add(colAlign)
         End If
+        dgvFields.Columns("colAlign").DisplayIndex = dgvFields.Columns.Count - 1
         dgvFields.Columns("Section").ReadOnly = True
         dgvFields.Columns("FieldName").ReadOnly = True
     End Sub

@@ -42,7 +42,7 @@ Partial Public Class frmReceiptGST
 
             Case 1 'Round Off To Nearest Decimal Limit
                 FlgX = (Val(Amount) - Int(Val(Amount))) * (10 ^ DecPlc)
-                FlgX0 = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                FlgX0 = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
                 If FlgX = 0 Then RoundOffAmount = Amount : Exit Function
 
                 If Not DCSApp.BlnMiddleEastCurrency Then
@@ -111,7 +111,7 @@ Partial Public Class frmReceiptGST
                 ' Whole amounts get a tiny fraction so that the text has a decimal point for the
                 ' integer part to be cut from.
                 If FlgX = 0 Then Amount = Amount & ".0000000001"
-                FlgX0 = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                FlgX0 = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
                 'Check Decimal Places
 
                 Dim TDV As String
@@ -145,7 +145,7 @@ Partial Public Class frmReceiptGST
                 FlgX = CInt((Val(Amount) - Int(Val(Amount))) * (10 ^ DecPlc))
 
                 If FlgX = 0 Then Amount = Amount & ".0000000001"
-                FlgX0 = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                FlgX0 = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
 
                 'Check Decimal Places
                 If FlgX = 0 Then Amount = Amount - 0.0000000001

@@ -147,7 +147,7 @@ Partial Public Class frmRepacking
                             Else
                                 Dim strAmount1 As String, DoubAmount As Double
                                 strAmount1 = Format((Amount / MinRndLimit), FmtAmount)
-                                DoubAmount = "0." & Mid(Val(strAmount1), InStr(1, Val(strAmount1), ".") + 1, Len(strAmount1) - (InStr(1, Val(strAmount1), ".")))
+                                DoubAmount = "0." & Mid(Val(strAmount1), InStr(1, CStr(Val(strAmount1)), ".") + 1, Len(strAmount1) - (InStr(1, CStr(Val(strAmount1)), ".")))
                                 ' A limit of 1 or less adds the limit when the fraction is below
                                 ' it, and twice the limit otherwise. For example, with 0.5, 10.30
                                 ' gives "10.50" and 10.70 gives "11.00".
@@ -187,7 +187,7 @@ Partial Public Class frmRepacking
                             Else
                                 Dim strAmount1 As String, DoubAmount As Double
                                 strAmount1 = Format((Amount / MinRndLimit), FmtAmount)
-                                DoubAmount = "0." & Mid(Val(strAmount1), InStr(1, Val(strAmount1), ".") + 1, Len(strAmount1) - (InStr(1, Val(strAmount1), ".")))
+                                DoubAmount = "0." & Mid(Val(strAmount1), InStr(1, CStr(Val(strAmount1)), ".") + 1, Len(strAmount1) - (InStr(1, CStr(Val(strAmount1)), ".")))
                                 ' A limit of 1 or less keeps the integer part, and adds the limit
                                 ' only when the fraction is above it. For example, with 0.5, 10.70
                                 ' gives "10.50" and 10.30 gives "10.00".

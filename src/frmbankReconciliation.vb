@@ -107,11 +107,11 @@ Public Class frmbankReconciliation
         Dim books As Double = Val(rs("Balance").ToString())
         Dim deposits As Double = Val(rs("Deposits").ToString())
         Dim withdrawals As Double = Val(rs("Withdrawals").ToString())
-        lblBooks.Text = Amt(books) & If(books >= 0, " Dr", " Cr")
+        lblBooks.Text = Amt(Math.Abs(books)) & If(books >= 0, " Dr", " Cr")
         lblDeposits.Text = Amt(deposits)
         lblWithdrawals.Text = Amt(withdrawals)
         Dim bank As Double = books - deposits + withdrawals
-        lblBankBalance.Text = Amt(bank) & If(bank >= 0, " Dr", " Cr")
+        lblBankBalance.Text = Amt(Math.Abs(bank)) & If(bank >= 0, " Dr", " Cr")
     End Sub
 
     Private Sub btnShow_Click(sender As Object, e As EventArgs) Handles btnShow.Click

@@ -38,7 +38,7 @@ Partial Public Class frmtransaction
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents ChkEnabledAutoUploadEinvoice As CheckBox
-    Friend WithEvents lblclose As Label
+    Friend WithEvents lblclose As System.Windows.Forms.Label
     Friend WithEvents txtSrate3 As DCSCustomControls.TextBoxDCS
     Friend WithEvents txtSrate2 As DCSCustomControls.TextBoxDCS
 

@@ -69,7 +69,7 @@ Public Class frmuserActivity
             dgvLog.DataSource = rs.sqlDT
             If dgvLog.Columns.Contains("Date") Then dgvLog.Columns("Date").DefaultCellStyle.Format = "dd/MMM/yyyy"
             If dgvLog.Columns.Contains("Time") Then dgvLog.Columns("Time").DefaultCellStyle.Format = "HH:mm:ss"
-            If dgvLog.Columns.Contains("Description") Then dgvLog.Columns("Description").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+            If dgvLog.Columns.Contains("Description") Then dgvLog.Columns("Description").Width = 320
             lblCount.Text = rs.RecordCount & " entries"
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, My.Settings.MainProductName)

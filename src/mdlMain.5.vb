@@ -36,7 +36,7 @@ Partial Module mdlMain
                         RoundOffAmount = Format(Amount, DecString)
                     Case 1 'NORMAL
                         DecPart = (Val(Amount) - Int(Val(Amount))) * 10 ^ DecPlc
-                        LCLAmount = Left(Amount, InStr(1, Amount, ".") - 1)
+                        LCLAmount = Left(Amount, InStr(1, CStr(Amount), ".") - 1)
 
                         If DecPart = 0 Then
                             RoundOffAmount = Amount
@@ -81,7 +81,7 @@ Partial Module mdlMain
                         If DecPart = 0 Then
                             Amount = Amount & ".0000000001"
                         End If
-                        LCLAmount = Left(Amount, InStr(1, Amount, ".") - 1)
+                        LCLAmount = Left(Amount, InStr(1, CStr(Amount), ".") - 1)
                         If MinRndLimit > 1 Then
 
                             sts = Format(Amount / MinRndLimit, DecString)
@@ -107,7 +107,7 @@ Partial Module mdlMain
                         If DecPart = 0 Then
                             Amount = Amount & ".0000000001"
                         End If
-                        LCLAmount = Left(Amount, InStr(1, Amount, ".") - 1)
+                        LCLAmount = Left(Amount, InStr(1, CStr(Amount), ".") - 1)
                         If DecPart = 0 Then
                             Amount = Amount - 0.0000000001
                         End If
