@@ -42,6 +42,11 @@ Public Class frmAccountsGroup
                 cboParentGroup.Focus()
                 Exit Sub
             End If
+            If MblnEditMode = True And InStr(rsParent("HID").ToString, "," & Val(txtAccountGroup.Tag.ToString) & ",") > 0 Then
+                MessageBox.Show("A group cannot be placed under one of its own sub groups.")
+                cboParentGroup.Focus()
+                Exit Sub
+            End If
             txtNature.Text = rsParent("Nature").ToString
             MHID = "," & MParentID & rsParent("HID").ToString
             MSortOrder = Val(rsParent("SortOrder").ToString)
@@ -66,6 +71,15 @@ Public Class frmAccountsGroup
             If MblnEditMode = False Then
                 cn.Execute("Insert Into tblAccountGroup (AccountGroupID,AccountGroup,Nature,ParentID,HID,SortOrder,ActiveStatus,UserID,SystemName,LastUpdateDate,LastUpdateTime) values (@AccountGroupID,@AccountGroup,@Nature,@ParentID,@HID,@SortOrder,@ActiveStatus,@UserID,@SystemName,@LastUpdateDate,@LastUpdateTime)")
             Else
+                ' Sub groups carry this group's HID after their own ids, so they follow the move.
+                Dim strOldHID As String = GetTableValue("tblAccountGroup", "HID", " where AccountGroupID=" & Val(newid)) & ""
+                If strOldHID <> MHID And strOldHID <> "" Then
+                    Dim rsSub As New sqlControl
+                    rsSub.AddParam("@OldTail", "," & newid & strOldHID)
+                    rsSub.AddParam("@NewTail", "," & newid & MHID)
+                    rsSub.AddParam("@Like", "%," & newid & ",%")
+                    rsSub.Execute("update tblAccountGroup set HID = replace(HID, @OldTail, @NewTail) where HID like @Like")
+                End If
                 cn.Execute("Update tblAccountGroup set AccountGroup = @AccountGroup, Nature = @Nature, ParentID = @ParentID, HID = @HID, SortOrder = @SortOrder, UserID = @UserID, SystemName = @SystemName, LastUpdateDate = @LastUpdateDate, LastUpdateTime = @LastUpdateTime where AccountGroupID = @AccountGroupID")
             End If
             ' Zero affected rows means nothing was written.
@@ -79,7 +93,9 @@ Public Class frmAccountsGroup
                     ControlPassed.AddItem(Trim(txtAccountGroup.Text), newid, "", -1)
                     ControlPassed.SelectItem(Val(newid))
                     If ControlPassed.Enabled = True And ControlPassed.Visible = True Then ControlPassed.Focus()
+                    Cursor = Cursors.Default
                     Me.Close()
+                    Exit Sub
                 End If
                 Call Loadwindow(False)
                 If txtAccountGroup.Enabled = True And txtAccountGroup.Visible = True Then txtAccountGroup.Focus()

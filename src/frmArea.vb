@@ -48,7 +48,9 @@ Public Class frmArea
                     ControlPassed.AddItem(Trim(txtArea.Text), newid, "", -1)
                     ControlPassed.SelectItem(Val(newid))
                     If ControlPassed.Enabled = True And ControlPassed.Visible = True Then ControlPassed.Focus()
+                    Cursor = Cursors.Default
                     Me.Close()
+                    Exit Sub
                 End If
                 Call Loadwindow(False)
                 If txtArea.Enabled = True And txtArea.Visible = True Then txtArea.Focus()

@@ -53,6 +53,8 @@ Public Class frmEndOfYear
                 If Not IsDBNull(rs("FystartDate")) Then mFyStart = CDate(rs("FystartDate"))
                 If Not IsDBNull(rs("FyEndDate")) Then mFyEnd = CDate(rs("FyEndDate"))
             End If
+            If mFyEnd.Year < 1900 Then mFyEnd = Date.Today
+            If mFyStart.Year < 1900 Then mFyStart = mFyEnd.AddYears(-1).AddDays(1)
             lblCurrentYear.Text = Format(mFyStart, "dd/MMM/yyyy") & " - " & Format(mFyEnd, "dd/MMM/yyyy")
             dtpNewStart.Value = mFyEnd.AddDays(1)
             dtpNewEnd.Value = mFyEnd.AddYears(1)

@@ -48,7 +48,9 @@ Public Class frmManufacturer
                     ControlPassed.AddItem(Trim(txtMnfName.Text), newid, "", -1)
                     ControlPassed.SelectItem(Val(newid))
                     If ControlPassed.Enabled = True And ControlPassed.Visible = True Then ControlPassed.Focus()
+                    Cursor = Cursors.Default
                     Me.Close()
+                    Exit Sub
                 End If
                 Call Loadwindow(False)
                 If txtMnfName.Enabled = True And txtMnfName.Visible = True Then txtMnfName.Focus()

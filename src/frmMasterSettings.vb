@@ -84,7 +84,7 @@ Public Class frmMasterSettings
             If i > 0 AndAlso Char.IsUpper(s(i)) AndAlso Not Char.IsUpper(s(i - 1)) Then sb.Append(" "c)
             sb.Append(If(i = 0, Char.ToUpper(s(i)), s(i)))
         Next
-        Return sb.ToString().Replace("&", " & ")
+        Return sb.ToString().Replace("&", " & ").Replace("  ", " ")
     End Function
 
     Private Sub frmMasterSettings_Load(sender As Object, e As EventArgs) Handles MyBase.Load

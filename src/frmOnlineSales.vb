@@ -163,7 +163,7 @@ Public Class frmOnlineSales
         rs.Open("Select Orderid, date_created as OrderDate, Number as OrderNo, total as BillAmount, payment_method_title as Payment, ShippingTitle as Shipping, billing_phone as MobileNo, shipping_first_name + ' ' + shipping_last_name as Party, shipping_postcode as PinCode From tblOnlineOrder Where blnprocessedToSales = 0 Order by date_created, Number")
         dgvOrders.DataSource = rs.sqlDT
         If dgvOrders.Columns.Contains("Orderid") Then dgvOrders.Columns("Orderid").Visible = False
-        If dgvOrders.Columns.Contains("Party") Then dgvOrders.Columns("Party").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        If dgvOrders.Columns.Contains("Party") Then dgvOrders.Columns("Party").Width = 200
         If rs.Exception = "" Then lblStatus.Text = rs.RecordCount & " orders waiting to be billed" & If(mLastOrders = Date.MinValue, "", ", last sync " & Format(mLastOrders, "HH:mm"))
         ShowLines()
     End Sub
@@ -177,7 +177,7 @@ Public Class frmOnlineSales
         rs.AddParam("@Orderid", dgvOrders.CurrentRow.Cells("Orderid").Value)
         rs.Open("Select ProductName as Product, sku as SKU, quantity as Qty, price as Price From tblOnlineOrderItem Where Orderid=@Orderid")
         dgvLines.DataSource = rs.sqlDT
-        If dgvLines.Columns.Contains("Product") Then dgvLines.Columns("Product").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        If dgvLines.Columns.Contains("Product") Then dgvLines.Columns("Product").Width = 250
     End Sub
 
     Private Sub dgvOrders_SelectionChanged(sender As Object, e As EventArgs) Handles dgvOrders.SelectionChanged
@@ -210,7 +210,7 @@ Public Class frmOnlineSales
                     p.sale_price = PriceOf(rs, salePrice).ToString(Globalization.CultureInfo.InvariantCulture)
                     Dim regular As Double = PriceOf(rs, regularPrice)
                     p.regular_price = If(regular = 0, p.sale_price, regular.ToString(Globalization.CultureInfo.InvariantCulture))
-                    p.stock_quantity = Val(rs("QOHNos").ToString())
+                    p.stock_quantity = CLng(Math.Floor(Val(rs("QOHNos").ToString())))
                     batch.Add(p)
                 End If
                 If batch.Count = 100 Then

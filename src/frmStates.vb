@@ -51,7 +51,9 @@ Public Class frmStates
                     ControlPassed.AddItem(Trim(txtState.Text), newid, "", -1)
                     ControlPassed.SelectItem(Val(newid))
                     If ControlPassed.Enabled = True And ControlPassed.Visible = True Then ControlPassed.Focus()
+                    Cursor = Cursors.Default
                     Me.Close()
+                    Exit Sub
                 End If
                 Call Loadwindow(False)
                 If txtState.Enabled = True And txtState.Visible = True Then txtState.Focus()

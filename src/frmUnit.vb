@@ -53,7 +53,9 @@ Public Class frmUnit
                     ControlPassed.AddItem(Trim(txtUnitName.Text), newid, "", -1)
                     ControlPassed.SelectItem(Val(newid))
                     If ControlPassed.Enabled = True And ControlPassed.Visible = True Then ControlPassed.Focus()
+                    Cursor = Cursors.Default
                     Me.Close()
+                    Exit Sub
                 End If
                 Call Loadwindow(False)
                 If txtUnitName.Enabled = True And txtUnitName.Visible = True Then txtUnitName.Focus()

@@ -75,7 +75,9 @@ Public Class frmlogin
             DCSApp.strusergroupid = Val(rs("GroupID").ToString)
             DCSApp.UserLedgerID = Val(rs("UserLedgerID").ToString)
             DCSApp.MstrAccessString = rs("AccessLevel").ToString
-            DCSApp.gBlnIsAdmin = (UCase(rs("GroupName").ToString) = "ADMIN")
+            ' The administrator group: group 1 (full rights in CheckUserPermission) or the group named
+            ' ADMIN (frmpasswordSales).
+            DCSApp.gBlnIsAdmin = (DCSApp.strusergroupid = 1 Or UCase(rs("GroupName").ToString) = "ADMIN")
             DCSApp.blnIsAdmin = DCSApp.gBlnIsAdmin
             DCSApp.AppDate = dtpAppDate.Value.Date
 
