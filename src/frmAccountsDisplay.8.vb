@@ -179,7 +179,7 @@ Partial Public Class frmAccountsDisplay
             Case "RECEIPTSPAYMENTSBANKCOLUMNAR".ToUpper.Replace(" ", ""),
                 "RECEIPTS & PAYMENTS BANK".ToString.Replace(" ", "")
                 ReceiptPaymentColumnar(dtpfrom.Value, dtpto.Value)
-            Case "Income & Expenditure Acc".ToUpper.Replace(" ", "")
+            Case "Income & Expenditure Acc".ToUpper.Replace(" ", ""), "INCOMEANDEXPENDITUREACCOUNT"
                 FillIncomeExpenditureAcc(dtpfrom.Value, dtpto.Value)
             Case "RATIOANALYSIS"
                 FillRatioz(dtpfrom.Value, dtpto.Value)

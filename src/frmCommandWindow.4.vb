@@ -8,7 +8,7 @@ Imports DCSCustomControls
 Partial Public Class frmCommandWindow
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         ' Only the form's direct children are visited. Controls inside containers are not reached
         ' by this loop.

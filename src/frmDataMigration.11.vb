@@ -10,7 +10,7 @@ Partial Public Class frmDataMigration
     ''' and the Dubai one asks for confirmation, may clear the company, migrates either ledgers or
     ''' the item-related masters, and then reloads the grid from the target table.
     ''' </summary>
-    Private Async Sub btnMigrate_Click(sender As Object, e As EventArgs)
+    Private Async Sub btnMigrate_Click(sender As Object, e As EventArgs) Handles btnMigrate.Click
         Try
             Dim migrationType = mMigrationType
             Select Case migrationType

@@ -71,12 +71,12 @@ Partial Public Class frmDataMigration
 
 
 
-    Private Sub dgvMigrationType_CellClick1(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgvMigrationType_CellClick1(sender As Object, e As DataGridViewCellEventArgs) Handles dgvMigrationType.CellClick
         SetDefaultMigrationCellStyle()
 
     End Sub
 
-    Private Sub dgvMigrationType_CellContentClick_1(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgvMigrationType_CellContentClick_1(sender As Object, e As DataGridViewCellEventArgs) Handles dgvMigrationType.CellContentClick
         SetDefaultMigrationCellStyle()
 
     End Sub
@@ -90,7 +90,7 @@ Partial Public Class frmDataMigration
     ''' <summary>
     ''' Moving forward always leaves a step to go back to.
     ''' </summary>
-    Private Sub btnNext_Click(sender As Object, e As EventArgs)
+    Private Sub btnNext_Click(sender As Object, e As EventArgs) Handles btnNext.Click
         MoveForward()
         btnPrevious.Enabled = True
 
@@ -99,7 +99,7 @@ Partial Public Class frmDataMigration
     ''' <summary>
     ''' A different server means the listed companies no longer apply.
     ''' </summary>
-    Private Sub cmbServer_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbServer_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbServer.SelectedIndexChanged
         ClearCompany()
     End Sub
 
@@ -110,7 +110,7 @@ Partial Public Class frmDataMigration
     ''' <summary>
     ''' A different client ID likewise invalidates the company list.
     ''' </summary>
-    Private Sub txtClientID_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtClientID_TextChanged(sender As Object, e As EventArgs) Handles txtClientID.TextChanged
         ClearCompany()
     End Sub
 
@@ -118,12 +118,12 @@ Partial Public Class frmDataMigration
     ''' <summary>
     ''' Moving back always leaves a step to go forward to.
     ''' </summary>
-    Private Sub btnPrevious_Click(sender As Object, e As EventArgs)
+    Private Sub btnPrevious_Click(sender As Object, e As EventArgs) Handles btnPrevious.Click
         MoveBackward()
         btnNext.Enabled = True
     End Sub
 
-    Private Sub btnExceltemplate_Click(sender As Object, e As EventArgs)
+    Private Sub btnExceltemplate_Click(sender As Object, e As EventArgs) Handles btnExceltemplate.Click
         Try
 
             ' "Select" is the placeholder entry and means no template type was chosen.
@@ -185,7 +185,7 @@ order by LName"
 
     End Sub
 
-    Private Sub btnImportData_Click(sender As Object, e As EventArgs)
+    Private Sub btnImportData_Click(sender As Object, e As EventArgs) Handles btnImportData.Click
         LoadDataFromCompany()
 
     End Sub

@@ -210,7 +210,7 @@ L1:
         End Try
     End Function
 
-    Private Sub dgvExcel_CellMouseMove(sender As Object, e As DataGridViewCellMouseEventArgs)
+    Private Sub dgvExcel_CellMouseMove(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvExcel.CellMouseMove
         Try
             ' A header row has index -1, so the lookup throws and the empty Catch skips the
             ' tooltip.
@@ -423,7 +423,7 @@ SELECT
     [ProductType]
 	from [dbo].[MigrateDataTmp]"
         cn.Execute(sqlstr)
-        cn.Execute("Delete * from MigrateDataTmp")
+        cn.Execute("Delete from MigrateDataTmp")
         cn.Execute(sqlstr)
 
     End Sub
@@ -461,12 +461,12 @@ SELECT
         End Try
     End Function
 
-    Private Sub dgvLog_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgvLog_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvLog.CellDoubleClick
         pnlLog.Visible = True
         txtLOG.Text = dgvLog.Item(e.ColumnIndex, e.RowIndex).Value.ToString
     End Sub
 
-    Private Sub btnHideLog_Click(sender As Object, e As EventArgs)
+    Private Sub btnHideLog_Click(sender As Object, e As EventArgs) Handles btnHideLog.Click
         pnlLog.Visible = False
     End Sub
 
@@ -474,7 +474,7 @@ SELECT
 
     End Sub
 
-    Private Sub ComboBoxDCS1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxDCS1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxDCS1.SelectedIndexChanged
         DCSApp.ExcelSeltype = ""
         ' Both SelectedText and Text are checked. Any other choice leaves ExcelSeltype empty.
         If ComboBoxDCS1.SelectedText = "Item" Or ComboBoxDCS1.Text = "Item" Then

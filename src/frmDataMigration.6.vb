@@ -60,7 +60,7 @@ CREATE TABLE   [dbo].[MigrateDataLedger](
         Application.DoEvents()
     End Function
 
-    Private Async Sub btnConnect_Click(sender As System.Object, e As System.EventArgs)
+    Private Async Sub btnConnect_Click(sender As System.Object, e As System.EventArgs) Handles btnConnect.Click
         Try
 
             ' Clearing first keeps a repeat connect from adding the same companies twice.

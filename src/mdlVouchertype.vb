@@ -35,7 +35,7 @@ Public Module mdlVouchertype
         PointofSale = 44
     End Enum
 
-    Public Class transSettings
+    Public Structure transSettings
         ''' <summary>What Enter does in a voucher (tblVchType.intEnterKeyBehavourMode).</summary>
         Public Enum PressingEnterKey
             ItemDiscount = 8
@@ -51,11 +51,11 @@ Public Module mdlVouchertype
         ' tblVchType
         Public MVchTypeID As Integer
         Public MParentVchTypeID As Integer
-        Public MVchType As String = ""
-        Public Prefix As String = ""
+        Public MVchType As String
+        Public Prefix As String
         Public Numberingmode As Integer
-        Public DebitGroupIDs As String = ""
-        Public CreditGroupIDs As String = ""
+        Public DebitGroupIDs As String
+        Public CreditGroupIDs As String
         Public BlnBillWiseDisc As Boolean
         Public BlnItemWisePerDisc As Boolean
         Public BlnItemWiseAmtDisc As Boolean
@@ -63,8 +63,8 @@ Public Module mdlVouchertype
         Public intBillOnLossAWB As Integer
         Public DBLRoundOffBlock As Double
         Public IntRoundOffMode As Integer
-        Public strPrimaryCCIDS As String = ""
-        Public strSecondaryCCIDS As String = ""
+        Public strPrimaryCCIDS As String
+        Public strSecondaryCCIDS As String
         Public intDEFMOPID As Integer
         Public defcardledgerid As Integer
         Public BLNLOCKMOP As Boolean
@@ -82,20 +82,20 @@ Public Module mdlVouchertype
         Public BLNLOCKPRINT2 As Boolean
         ''' <summary>Item grid column widths by column index (ColwidthStr, ";"-separated).</summary>
         Public StrColWidth() As String
-        Public StrgridColor As String = "0"
-        Public GridColor As String = ""
-        Public GridHeaderColor As String = ""
-        Public GridselectedRow As String = ""
-        Public GridHeaderFont As String = ""
-        Public GridBackColor As String = ""
-        Public GridAlternatCellColor As String = ""
-        Public GridCellColor As String = ""
-        Public GridFontColor As String = ""
-        Public WindowBackColor As String = ""
-        Public ContrastBackColor As String = ""
+        Public StrgridColor As String
+        Public GridColor As String
+        Public GridHeaderColor As String
+        Public GridselectedRow As String
+        Public GridHeaderFont As String
+        Public GridBackColor As String
+        Public GridAlternatCellColor As String
+        Public GridCellColor As String
+        Public GridFontColor As String
+        Public WindowBackColor As String
+        Public ContrastBackColor As String
         Public BlnEnableCustomFormColor As Boolean
-        Public defaultcriteria As String = ""
-        Public strsmartsearchQuery As String = ""
+        Public defaultcriteria As String
+        Public strsmartsearchQuery As String
         Public IntSmartSearchBehavourMode As Integer
         Public BlnBillDiscAmtEntry As Boolean
         Public intEnterKeyBehavourMode As Integer
@@ -103,16 +103,16 @@ Public Module mdlVouchertype
         Public IntdefaultFocusColumnID As Integer
         Public IntFillItemDiscountNonePMC As Integer
         Public IntFillBillDiscountNoneCA As Integer
-        Public strOrderVchTypeIDS As String = ""
-        Public strNoteVchTypeIDS As String = ""
-        Public strQuotationVchTypeIDS As String = ""
+        Public strOrderVchTypeIDS As String
+        Public strNoteVchTypeIDS As String
+        Public strQuotationVchTypeIDS As String
         Public IntPrintCopies As Integer
         Public returnvchtypeID As Integer
         Public blnMobileVoucher As Boolean
         Public BlnHideZeroQtyFromVirtuaSearch As Boolean
-        Public CounterOpen As String = ""
-        Public CounterClosed As String = ""
-        Public CounterBilling As String = ""
+        Public CounterOpen As String
+        Public CounterClosed As String
+        Public CounterBilling As String
         Public blnDateFormatter As Boolean
         Public intDEFTAXINCLU As Integer
         Public blnMRPRATE As Boolean
@@ -194,28 +194,28 @@ Public Module mdlVouchertype
 
         ' tblDeviceConfig (this computer)
         Public BLNEnableBarCodeWeighingMachine As Boolean
-        Public StrBarCodeWeighingMachineValue As String = ""
-        Public BCString As String = ""
-        Public QRCodeSplitChar As String = ""
-        Public QRCodeString As String = ""
-        Public InvSqlInjectionSplitChar As String = ""
-        Public InvSqlInjectionCodeString As String = ""
+        Public StrBarCodeWeighingMachineValue As String
+        Public BCString As String
+        Public QRCodeSplitChar As String
+        Public QRCodeString As String
+        Public InvSqlInjectionSplitChar As String
+        Public InvSqlInjectionCodeString As String
         Public WM_BlnWeighingMachineEnabled As Boolean
-        Public WM_Port As String = ""
-        Public WM_DataBit As Integer = 8
-        Public WM_BitStop As Integer = 1
+        Public WM_Port As String
+        Public WM_DataBit As Integer
+        Public WM_BitStop As Integer
         Public PD_BlnPoleDisplayEnabled As Boolean
-        Public PD_Port As String = ""
-        Public PD_BitPerSecond As Integer = 9600
-        Public PD_DataBit As Integer = 8
-        Public PD_Parity As String = "None"
-        Public PD_BitStop As Integer = 1
-        Public PD_CharacterWidth As Integer = 20
-        Public PD_TestMessage As String = ""
+        Public PD_Port As String
+        Public PD_BitPerSecond As Integer
+        Public PD_DataBit As Integer
+        Public PD_Parity As String
+        Public PD_BitStop As Integer
+        Public PD_CharacterWidth As Integer
+        Public PD_TestMessage As String
         Public LED8_BlnPoleDisplayEnabled As Boolean
-        Public LED8_Port As String = ""
-        Public LED8_BitPerSecond As Integer = 2400
-    End Class
+        Public LED8_Port As String
+        Public LED8_BitPerSecond As Integer
+    End Structure
 
     ''' <summary>The settings read from tblvchtypeGenSettings, by SettingsName.</summary>
     Private ReadOnly GeneralSettingNames() As String = {
@@ -238,7 +238,17 @@ Public Module mdlVouchertype
     ''' settings of the logged-in user's group and this computer's devices.
     ''' </summary>
     Public Sub FillVchTypeClass(ByVal VchTypeID As Long, ByRef mytrans As transSettings)
-        If mytrans Is Nothing Then mytrans = New transSettings
+        With mytrans
+            .StrgridColor = "0"
+            .WM_DataBit = 8
+            .WM_BitStop = 1
+            .PD_BitPerSecond = 9600
+            .PD_DataBit = 8
+            .PD_Parity = "None"
+            .PD_BitStop = 1
+            .PD_CharacterWidth = 20
+            .LED8_BitPerSecond = 2400
+        End With
         mytrans.MVchTypeID = CInt(VchTypeID)
         Dim rs As New sqlControl
         Dim blnTouchScreen As Boolean
@@ -352,11 +362,13 @@ Public Module mdlVouchertype
             enabled(rs("SettingsName") & "") = ColBln(rs, "BlnEnabled")
             rs.MoveNext()
         Loop
+        Dim boxed As Object = mytrans
         For Each name As String In GeneralSettingNames
             Dim value As Boolean = False
             enabled.TryGetValue(name, value)
-            GetType(transSettings).GetField(name, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).SetValue(mytrans, value)
+            GetType(transSettings).GetField(name, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).SetValue(boxed, value)
         Next
+        mytrans = CType(boxed, transSettings)
         ' A touch-screen type takes these from its touch settings (empty = all checked).
         If blnTouchScreen Then
             mytrans.BLNCASHDESK = ListHas(strTouch, 0)
