@@ -371,8 +371,31 @@ Partial Public Class frmInwardtransaction
     End Sub
 
     Private Sub txtSrate_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSrate1.KeyDown, txtSrate2.KeyDown, txtSrate3.KeyDown, txtSrate4.KeyDown, txtSrate5.KeyDown,
-            txtSrate1Per.KeyDown, txtSrate2Per.KeyDown, txtSrate3Per.KeyDown, txtSrate4Per.KeyDown, txtSrate5Per.KeyDown, txtSaleableQty.KeyDown, chkApplyFloodCess.KeyDown
+            txtSrate1Per.KeyDown, txtSrate2Per.KeyDown, txtSrate3Per.KeyDown, txtSrate4Per.KeyDown, txtSrate5Per.KeyDown
+        ' Enter moves on by itself in these boxes; the rates are worked out as they are typed.
+    End Sub
+
+    Private Sub chkApplyFloodCess_KeyDown(sender As Object, e As KeyEventArgs) Handles chkApplyFloodCess.KeyDown
         mdlMain.KeyDownCode(e)
+    End Sub
+
+    Private Sub txtSaleableQty_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSaleableQty.KeyDown
+        ' Enter takes the worked-out rate of one piece into the rate box and closes the calculator;
+        ' Escape closes it unchanged.
+        Try
+            If e.KeyCode = Keys.Enter Then
+                txtSaleableQty.SuppressNavigation = True
+                e.SuppressKeyPress = True
+                If Val(txtMyRate.Text) > 0 Then txtrate.Text = txtMyRate.Text
+                PanelRateCalc.Visible = False
+                txtrate.Focus()
+            ElseIf e.KeyCode = Keys.Escape Then
+                PanelRateCalc.Visible = False
+                txtrate.Focus()
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
+        End Try
     End Sub
 
     Private Sub txtMRP_TextChanged(sender As Object, e As EventArgs) Handles txtMRP.TextChanged

@@ -23,10 +23,11 @@ Partial Public Class frmItemBatch
             If mTabpage3 Is Nothing Then mTabpage3 = tbpBox
             ClearBatchControls()
 
-            ' Item header: name, code, batch mode, tax of its HSN class and the purchase-inclusive flag.
+            ' Item header: name, code, batch mode, and the tax class of its HSN code (GST and VAT
+            ' rates, purchase rate tax-inclusive or not).
             Dim db As New sqlControl
             db.AddParam("@ItemID", ItemID)
-            db.Open("Select i.ItemID,i.ItemCode,i.ItemName,isnull(i.BatchMode,'') as BatchMode,isnull(i.unitid,0) as unitid,isnull(i.Unit,'') as Unit,isnull(i.RateInclusivePurchase,0) as RateInclusivePurchase,isnull(h.IGSTTaxPer,0) as IGSTTaxPer from tblItemMaster i left join tblHSNCode h on i.HSNID=h.HSNID where i.ItemID=@ItemID")
+            db.Open("Select i.ItemID,i.ItemCode,i.ItemName,isnull(i.BatchMode,'') as BatchMode,isnull(i.unitid,0) as unitid,isnull(i.Unit,'') as Unit,isnull(t.RateInclusivePurchase,0) as RateInclusivePurchase,isnull(t.IGSTTaxPer,isnull(h.IGSTTaxPer,0)) as IGSTTaxPer,isnull(t.VAT,0) as VAT from tblItemMaster i left join tblHSNCode h on i.HSNID=h.HSNID left join tblTaxClass t on h.TaxClassID=t.TaxClassID where i.ItemID=@ItemID")
             If db.eof Then
                 MessageBox.Show("Item not found.", My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
@@ -38,7 +39,7 @@ Partial Public Class frmItemBatch
             lblbatchMode.Tag = db("BatchMode").ToString
             lblbatchMode.Text = db("BatchMode").ToString
             IGSTTaxPer = Val(db("IGSTTaxPer") & "")
-            VATper = IGSTTaxPer
+            VATper = Val(db("VAT") & "")
             blnRateInclusivePurchase = Val(db("RateInclusivePurchase") & "") <> 0
             mUnitID = Val(db("unitid") & "")
 
