@@ -423,7 +423,7 @@ Public Class clsItem
             Me.Unit = .cmbUnit.SelectedItem.ToString
             Me.UNITID = .cmbUnit.ItemData(.cmbUnit.SelectedIndex)
             Me.NoOFUnit = .cmbUnit.ItemDataString(.cmbUnit.SelectedIndex)
-            Me.ROL = Replace(.txtROL.Text.ToString, "'", "''")
+            Me.ROL = Val(.txtROL.Text.ToString)
             Me.MinQty = Val(.txtMinQty.Text.ToString)
             Me.MaxQty = Val(.txtMaxQty.Text.ToString)
             Me.MinRate = Val(.txtMinRate.Text.ToString)
@@ -595,6 +595,122 @@ Public Class clsItem
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Function
+    ''' <summary>
+    ''' Writes the item to tblItemMaster: a new row under the next ItemID, or in edit mode the row of
+    ''' ItemID. Each entry of BatchDetails then becomes the item's base-unit stock row (UnitID 0) in
+    ''' tblItemStock: an entry with an ItemStockID has that row's rates rewritten (its batch code
+    ''' stays), any other is a new stock group whose batch code, left empty, is "BATCH" and the item
+    ''' id, as the other windows name a batch when none is given. It all runs in one transaction;
+    ''' False when any part was not written.
+    ''' </summary>
     Public Function Save(ByVal blnEditMode As Boolean) As Boolean
+        Dim cn As New sqlControl
+        ' The form constructor keeps the free texts as SQL literals (quotes doubled); the parameters
+        ' take them plain.
+        Dim Plain = Function(ByVal s As String) Replace(s & "", "''", "'")
+        Try
+            If blnEditMode = False Or ItemID <= 0 Then ItemID = GetMaxID("tblItemMaster", "ItemID", "", "")
+            cn.BeginTrans = True
+            cn.AddParam("@ItemID", ItemID)
+            cn.AddParam("@ItemCode", ItemCode)
+            cn.AddParam("@ItemName", ItemName)
+            cn.AddParam("@MNFID", MnfID)
+            cn.AddParam("@Manufacturer", Manufacturer.ToString)
+            cn.AddParam("@DepartmentID", DepartmentID)
+            cn.AddParam("@CategoryID", CategoryID)
+            cn.AddParam("@PGID", PGID)
+            cn.AddParam("@HSNID", HSNID)
+            cn.AddParam("@Unit", Unit)
+            cn.AddParam("@UnitID", UNITID)
+            cn.AddParam("@ROL", ROL)
+            cn.AddParam("@MinQty", MinQty)
+            cn.AddParam("@MaxQty", MaxQty)
+            cn.AddParam("@MinRate", MinRate)
+            cn.AddParam("@MaxRate", MaxRate)
+            cn.AddParam("@Rack", Plain(Rack))
+            cn.AddParam("@AgentCommPer", AgentCommPer)
+            cn.AddParam("@Coolie", Coolie)
+            cn.AddParam("@PLUNo", Plain(PLUNO))
+            cn.AddParam("@ProductType", ProductType)
+            cn.AddParam("@ProductTypeID", ProductTypeID)
+            cn.AddParam("@Description", Plain(Description))
+            cn.AddParam("@ItemNameUniCode", Plain(ItemNameUniCode))
+            cn.AddParam("@ItemCodeUniCode", Plain(ItemCodeUniCode))
+            cn.AddParam("@ActiveStatus", ActiveStatus)
+            cn.AddParam("@UPC", Plain(UPC))
+            cn.AddParam("@BatchMode", BatchMode)
+            cn.AddParam("@BlnExpiry", BlnExpiry)
+            cn.AddParam("@IntNoOrWeight", IntNoOrWeight)
+            cn.AddParam("@Notes", Plain(Notes))
+            cn.AddParam("@UserID", UserID)
+            cn.AddParam("@SystemName", SystemName)
+            cn.AddParam("@LastUpdateDate", LastUpdateDate.Date)
+            cn.AddParam("@LastUpdateTime", New Date(1900, 1, 1).Add(LastUpdateTime.TimeOfDay))
+            If blnEditMode Then
+                cn.Execute("Update tblItemMaster set ItemCode=@ItemCode,ItemName=@ItemName,MNFID=@MNFID,Manufacturer=@Manufacturer,DepartmentID=@DepartmentID,CategoryID=@CategoryID,PGID=@PGID,HSNID=@HSNID," &
+                           "Unit=@Unit,UnitID=@UnitID,ROL=@ROL,MinQty=@MinQty,MaxQty=@MaxQty,MinRate=@MinRate,MaxRate=@MaxRate,Rack=@Rack,AgentCommPer=@AgentCommPer,Coolie=@Coolie,PLUNo=@PLUNo," &
+                           "ProductType=@ProductType,ProductTypeID=@ProductTypeID,Description=@Description,ItemNameUniCode=@ItemNameUniCode,ItemCodeUniCode=@ItemCodeUniCode,ActiveStatus=@ActiveStatus,UPC=@UPC," &
+                           "BatchMode=@BatchMode,BlnExpiry=@BlnExpiry,IntNoOrWeight=@IntNoOrWeight,Notes=@Notes,UserID=@UserID,SystemName=@SystemName,LastUpdateDate=@LastUpdateDate,LastUpdateTime=@LastUpdateTime where ItemID=@ItemID")
+            Else
+                cn.Execute("Insert into tblItemMaster (ItemID,ItemCode,ItemName,MNFID,Manufacturer,DepartmentID,CategoryID,PGID,HSNID,Unit,UnitID,ROL,MinQty,MaxQty,MinRate,MaxRate,Rack,AgentCommPer,Coolie,PLUNo," &
+                           "ProductType,ProductTypeID,Description,ItemNameUniCode,ItemCodeUniCode,ActiveStatus,UPC,BatchMode,BlnExpiry,IntNoOrWeight,Notes,UserID,SystemName,LastUpdateDate,LastUpdateTime) values (" &
+                           "@ItemID,@ItemCode,@ItemName,@MNFID,@Manufacturer,@DepartmentID,@CategoryID,@PGID,@HSNID,@Unit,@UnitID,@ROL,@MinQty,@MaxQty,@MinRate,@MaxRate,@Rack,@AgentCommPer,@Coolie,@PLUNo," &
+                           "@ProductType,@ProductTypeID,@Description,@ItemNameUniCode,@ItemCodeUniCode,@ActiveStatus,@UPC,@BatchMode,@BlnExpiry,@IntNoOrWeight,@Notes,@UserID,@SystemName,@LastUpdateDate,@LastUpdateTime)")
+            End If
+            If cn.RecordCount <= 0 Then
+                MsgBox("Unable to update to  Database tables" & cn.Exception)
+                cn.RollbackTrans = True
+                Return False
+            End If
+
+            For Each Batch As clsBatchDetails In BatchDetails
+                If Trim(Batch.BatchCode & "") = "" Then Batch.BatchCode = "BATCH" & ItemID
+                ' Single precision rates go in as decimals, so 12.3 is stored as 12.3.
+                cn.AddParam("@ItemID", ItemID)
+                cn.AddParam("@MRP", CDec(Batch.MRP))
+                cn.AddParam("@Prate", CDec(Batch.Prate))
+                cn.AddParam("@Srate1", CDec(Batch.Srate1))
+                cn.AddParam("@Srate2", CDec(Batch.Srate2))
+                cn.AddParam("@Srate3", CDec(Batch.Srate3))
+                cn.AddParam("@Srate4", CDec(Batch.Srate4))
+                cn.AddParam("@Srate5", CDec(Batch.Srate5))
+                cn.AddParam("@Srate1Per", CDec(Batch.Srate1Per))
+                cn.AddParam("@Srate2Per", CDec(Batch.Srate2Per))
+                cn.AddParam("@Srate3Per", CDec(Batch.Srate3Per))
+                cn.AddParam("@Srate4Per", CDec(Batch.Srate4Per))
+                cn.AddParam("@Srate5Per", CDec(Batch.Srate5Per))
+                cn.AddParam("@DiscMode", Batch.DiscMode)
+                If Batch.ItemStockID > 0 Then
+                    cn.AddParam("@ItemStockID", Batch.ItemStockID)
+                    cn.Execute("Update tblItemStock set MRP=@MRP,Prate=@Prate,Crate=@Prate,Srate1=@Srate1,Srate2=@Srate2,Srate3=@Srate3,Srate4=@Srate4,Srate5=@Srate5," &
+                               "Srate1Per=@Srate1Per,Srate2Per=@Srate2Per,Srate3Per=@Srate3Per,Srate4Per=@Srate4Per,Srate5Per=@Srate5Per,DiscMode=@DiscMode where ItemStockID=@ItemStockID and ItemID=@ItemID")
+                Else
+                    ' A new stock group with the next batch number; the base row carries the unit name and
+                    ' empty packet and box links, as the batch window writes it.
+                    Batch.ItemStockGroupID = GetMaxID("tblItemStock", "ItemStockGroupId", "", "")
+                    cn.AddParam("@BatchUnique", Replace(Batch.BatchCode, "'", ""))
+                    cn.AddParam("@BatchCode", Batch.BatchCode)
+                    cn.AddParam("@Expirydate", DateAdd(DateInterval.Year, 1, Date.Today))
+                    cn.AddParam("@Unit1", Unit)
+                    cn.AddParam("@GroupID", Batch.ItemStockGroupID)
+                    cn.AddParam("@BatchID", Val(GetTableValue("tblItemStock", "isnull(Max(BatchID),0)+1") & ""))
+                    cn.Execute("Insert into tblItemStock (ItemID,BatchUnique,BatchCode,MRP,Prate,Crate,CRateTaxInclusive,Srate1,Srate2,Srate3,Srate4,Srate5,Srate1Per,Srate2Per,Srate3Per,Srate4Per,Srate5Per," &
+                               "mrpper,Unit1Conv,Unit2Conv,Unit3Conv,Expirydate,SerialNo1,SerialNo2,SerialNo3,UnitID,DiscMode,Unit2BatchUnique,Unit3BatchUnique,Unit1,Unit2,Unit3,ActiveStatus,itemStockGroupId,BatchID,qty) values (" &
+                               "@ItemID,@BatchUnique,@BatchCode,@MRP,@Prate,@Prate,0,@Srate1,@Srate2,@Srate3,@Srate4,@Srate5,@Srate1Per,@Srate2Per,@Srate3Per,@Srate4Per,@Srate5Per," &
+                               "0,1,0,0,@Expirydate,'','','',0,@DiscMode,'','',@Unit1,'','',1,@GroupID,@BatchID,0)")
+                End If
+                If cn.RecordCount <= 0 Then
+                    MsgBox("Unable to update to  Database tables" & cn.Exception)
+                    cn.RollbackTrans = True
+                    Return False
+                End If
+            Next
+            cn.CommitTrans = True
+            Return cn.Exception = ""
+        Catch ex As Exception
+            cn.RollbackTrans = True
+            MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return False
+        End Try
     End Function
 End Class

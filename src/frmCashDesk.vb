@@ -44,7 +44,7 @@ Partial Public Class frmcashDesk
     ''' VB.NET applies the As clause to every name in the list, so cn and rs are both sqlControl.
     ''' Neither is a Variant or Object as it would be in older VB.
     ''' </summary>
-    Dim cn, rs As sqlControl
+    Dim cn, rs As New sqlControl
     Dim CDCOLOR As ColorDialog
     ''' <summary>
     ''' Long is 64-bit in VB.NET, so these IDs hold values beyond the Int32 range.

@@ -168,18 +168,18 @@ Partial Public Class frmDeviceIntegration
 
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Me.Close()
     End Sub
 
-    Private Sub tgsLED8Display_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub tgsLED8Display_CheckedChanged(sender As Object, e As EventArgs) Handles tgsLED8Display.CheckedChanged
         disablecontrol()
     End Sub
-    Private Sub tgsLED8Display_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub tgsLED8Display_KeyDown(sender As Object, e As KeyEventArgs) Handles tgsLED8Display.KeyDown
         KeyDownCode(e)
     End Sub
 
-    Private Sub btntestLED8display_Click(sender As Object, e As EventArgs)
+    Private Sub btntestLED8display_Click(sender As Object, e As EventArgs) Handles btntestLED8display.Click
         Try
             ' A fixed sample value is sent as a total to test the display.
             LED8Display(LED8CustomerDisplay.CustomerDispiayType.Total, "123456")

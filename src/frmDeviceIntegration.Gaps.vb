@@ -205,7 +205,7 @@ Partial Public Class frmDeviceIntegration
             cmbfourthfeildvalueandlengthQR, txtfourthfeildlengthQR, cmbSixthfeildvalueandlengthQR, txtSixthfeildlengthQR)
     End Function
 
-    Private Sub BarcodeFields_TextChanged(sender As Object, e As EventArgs) Handles txtBDevicemodelNo.TextChanged, txtWeightfiealdIdentification.TextChanged,
+    Private Sub BarcodeFields_TextChanged(sender As Object, e As EventArgs) Handles txtBDevicemodelNo.TextChanged, txtQtyFieldIdentificationValue.TextChanged, txtWeightfiealdIdentification.TextChanged,
             cmbSecondfeildnameandlength.TextChanged, txtSecondFeidlenght.TextChanged, cmbthirdfeildnameandlenghth.TextChanged, txtthirdfeildlengh.TextChanged,
             cmbfourthfeildvalueandlength.TextChanged, txtfourthfeildlength.TextChanged, cmbSixthfeildvalueandlength.TextChanged, txtSixthfeildlength.TextChanged,
             tgsBarcodeScaning.TextChanged
@@ -294,6 +294,23 @@ Partial Public Class frmDeviceIntegration
                 {"PoleDataBits", cmbPoleDataBits.Text}, {"PoleParity", cmbPoleParity.Text}, {"PoleStopBits", cmbPoleStopBits.Text},
                 {"PoleFlowControl", cmbPoleFlowControl.Text}, {"PoleDisplayLines", txtPoleDisplayLines.Text},
                 {"PoleCharacterWidth", TxtCharacterWidth.Text}, {"PoleTestMessage", TxtTestMessage.Text}})
+            Me.Close()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+
+    Private Sub btnLED8Save_Click(sender As Object, e As EventArgs) Handles btnLED8Save.Click
+        Try
+            If tgsLED8Display.Checked And cmbLED8Port.Text = "" Then
+                MessageBox.Show("Select the port of the LED8 display")
+                cmbLED8Port.Focus()
+                Exit Sub
+            End If
+            SaveConfig(New Dictionary(Of String, Object) From {
+                {"blnled8", IIf(tgsLED8Display.Checked, 1, 0)}, {"LED8PORT", cmbLED8Port.Text}, {"LED8BPS", cmbLED8BitsPerSecond.Text},
+                {"LED8databits", cmbLED8DataBits.Text}, {"LED8Parity", cmbLED8Parity.Text}, {"LED8StopBits", cmbLED8StopBits.Text},
+                {"LED8FlowControl", cmbLED8FlowControl.Text}})
             Me.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

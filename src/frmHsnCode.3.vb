@@ -5,7 +5,7 @@ Imports System.Data.SqlClient
 Partial Public Class frmHsnCode
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmdSave_Click(sender As Object, e As EventArgs)
+    Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
         ' The permission checked depends on the mode: update when editing, new entry otherwise.
         If Not CheckUserPermission(If(MblnEditMode, UserActivity.UpdateEntry, UserActivity.new_Entry), "HSNCode", False, "") Then Exit Sub
         Dim intCurrentHsnID As Integer

@@ -200,7 +200,7 @@ Partial Public Class frmItemMaster
     End Sub
 
     ''' <summary>
-    ''' The basis combo is applied when focus leaves it, not when the selection changes.
+    ''' The basis combo is applied when focus leaves it, and when the user picks another basis.
     ''' </summary>
     Private Sub cmbPrate_LostFocus(sender As Object, e As EventArgs) Handles cmbPrate.LostFocus
         calculateRate()

@@ -226,11 +226,11 @@ Herr:
         Resume
     End Function
 
-    Private Sub BtnVerCls_Click(sender As Object, e As EventArgs)
+    Private Sub BtnVerCls_Click(sender As Object, e As EventArgs) Handles BtnVerCls.Click
         GrpOTP.Visible = False
     End Sub
 
-    Private Sub BtnOtpOK_Click(sender As Object, e As EventArgs)
+    Private Sub BtnOtpOK_Click(sender As Object, e As EventArgs) Handles BtnOtpOK.Click
         If Trim(txtVerCode.Text) = "" Then
             MsgBox("Please enter a Valid OTP..")
         Else
@@ -261,7 +261,7 @@ Herr:
 
     End Sub
 
-    Private Sub btnresend_Click(sender As Object, e As EventArgs)
+    Private Sub btnresend_Click(sender As Object, e As EventArgs) Handles btnresend.Click
         Me.blnresend = True
         OTPGeneration()
     End Sub
@@ -277,7 +277,7 @@ Herr:
 
     End Sub
 
-    Private Sub cmbDMnumber_Click(sender As Object, e As EventArgs)
+    Private Sub cmbDMnumber_Click(sender As Object, e As EventArgs) Handles cmbDMnumber.Click
         Dim mRs As sqlControl
         mRs = New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
         If cmbDMnumber.Text <> "" Then mRs.Open("SELECT mob from tbldealer where dealername='" & Replace(cmbDMnumber.Text, "'", "''") & "' ")
@@ -306,7 +306,7 @@ Herr:
         Panel2.Visible = False
     End Sub
 
-    Private Sub btnDMnum_Click(sender As Object, e As EventArgs)
+    Private Sub btnDMnum_Click(sender As Object, e As EventArgs) Handles btnDMnum.Click
         Panel2.Visible = True
         Panel2.BringToFront()
 

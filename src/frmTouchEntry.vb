@@ -4,7 +4,7 @@ Partial Public Class frmTouchEntry
     Private MdblWeighingmachineValue As Double
     Private MWM_IdentifierLen As Integer
     Private mytrans As mdlVouchertype.transSettings
-    Private rs As sqlControl
+    Private rs As New sqlControl
 
     ''' <summary>
     ''' Returns True when the item line was filled. BlnSQLinjectionDone is set True only when the

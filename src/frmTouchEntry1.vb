@@ -174,7 +174,7 @@ Partial Public Class frmTouchEntry
     Dim StrMastertableName As String
     Dim StrDetailTableName As String
     Dim mConvertionTYpe As String
-    Dim bsdata As sqlControl
+    Dim bsdata As New sqlControl
     Dim BlnHeldBillForSave As Boolean
 
     Private btn1 As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -182,7 +182,7 @@ Partial Public Class frmTouchEntry
     Private btn3 As System.Windows.Forms.DataGridViewTextBoxColumn
     Private btn4 As System.Windows.Forms.DataGridViewTextBoxColumn
     Private btn5 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Private dgv As clsCalculationGrid
+    Private dgv As New clsCalculationGrid
     Private temCrate As Double
 
     Dim CmbledgerId As Integer

@@ -5,6 +5,8 @@ Partial Public Class frmVouchertype
 
     ''' <summary>The label whose colour the colour picker sets.</summary>
     Private ColorTarget As Label
+    ''' <summary>True while the picker shows the target's colour, which is not a choice.</summary>
+    Private blnShowingColor As Boolean
 
     Public Sub New()
         InitializeComponent()
@@ -19,17 +21,18 @@ Partial Public Class frmVouchertype
     ''' visibility, "Anywhere" always last. SearchSQLSettings (as GetSearchSQLSettings writes it,
     ''' "Field=1;Field=0;...") gives the order and visibility; fields it lacks follow unchecked.
     ''' </summary>
-    Private Sub FillVirtuaSearchGridConfig(ByVal IntPVchTypeId As Integer, ByVal SearchSQLSettings As String)
+    Private Sub FillVirtuaSearchGridConfig(ByVal IntPVchTypeId As Integer, ByVal SearchSQLSettings As Object)
         Try
             Dim fields As New List(Of String)(SearchFields(IntPVchTypeId))
             DGVConfig.Rows.Clear()
             Dim blnAnywhere As Boolean = True
-            If Trim(SearchSQLSettings & "") = "" Then
+            Dim strSettings As String = SearchSQLSettings & ""
+            If Trim(strSettings) = "" Then
                 For Each f As String In fields
                     DGVConfig.Rows.Add(f, True)
                 Next
             Else
-                For Each part As String In Split(SearchSQLSettings, ";")
+                For Each part As String In Split(strSettings, ";")
                     Dim kv() As String = Split(part, "=")
                     If kv(0).Trim = "" Then Continue For
                     Dim blnShow As Boolean = UBound(kv) > 0 AndAlso Val(kv(1)) = 1
@@ -207,7 +210,7 @@ Partial Public Class frmVouchertype
         tabVchTYpe.SelectedIndex = intPage
         For Each tlp As Control In flpSettings.Controls
             For Each b As Control In tlp.Controls
-                If TypeOf b Is Button Then b.BackColor = IIf(b Is btn, My.Settings.MyContrastColor, Color.Transparent)
+                If TypeOf b Is Button Then b.BackColor = IIf(b Is btn, My.Settings.MyContrastColor, SystemColors.Control)
             Next
         Next
     End Sub
@@ -352,7 +355,7 @@ Partial Public Class frmVouchertype
         txtRoundOffBlock.Enabled = cboRoundoff.SelectedIndex > 0 And cboRoundoff.SelectedIndex < 4
     End Sub
 
-    ''' <summary>A bill on loss cannot pass where a negative balance is blocked any less strictly.</summary>
+    ''' <summary>The tooltip tells what the negative balance choice does.</summary>
     Private Sub cboNegative_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboNegative.SelectedIndexChanged
         If cboNegative.SelectedIndex < 0 Then Exit Sub
         ToolTip1.SetToolTip(cboNegative, "Negative balance: " & cboNegative.Text)
@@ -391,12 +394,14 @@ Partial Public Class frmVouchertype
     End Sub
 
     Private Sub CmbColor_GotFocus(sender As Object, e As EventArgs) Handles CmbColor.GotFocus
+        blnShowingColor = True
         If ColorTarget IsNot Nothing Then CmbColor.SelectedIndex = CmbColor.FindStringExact(ColorTarget.BackColor.Name)
+        blnShowingColor = False
         CmbColor.DroppedDown = True
     End Sub
 
     Private Sub CmbColor_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbColor.SelectedIndexChanged
-        If ColorTarget Is Nothing Or CmbColor.SelectedIndex < 0 Or Not CmbColor.Focused Then Exit Sub
+        If ColorTarget Is Nothing Or CmbColor.SelectedIndex < 0 Or blnShowingColor Then Exit Sub
         ColorTarget.BackColor = Color.FromName(CmbColor.Text)
         ColorTarget.Text = CmbColor.Text
         panelColorPicker.Visible = False

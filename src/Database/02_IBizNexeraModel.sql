@@ -594,7 +594,11 @@ CREATE TABLE dbo.tblItemMaster (
     onlineofferExpOn datetime NULL,
     onlineminimumQuantity float NULL,
     onlinerating numeric(18,0) NULL,
-    onlinewarrantyterms varchar(max) NULL
+    onlinewarrantyterms varchar(max) NULL,
+    UserID numeric(18,0) NULL,
+    SystemName varchar(200) NULL,
+    LastUpdateDate datetime NULL,
+    LastUpdateTime datetime NULL
 )
 GO
 
@@ -2137,6 +2141,7 @@ CREATE TABLE dbo.tblCCardLedger (
 GO
 
 CREATE TABLE dbo.tblDeviceConfig (
+    TerminalConfigID numeric(18,0) IDENTITY(1,1) NOT NULL PRIMARY KEY,
     LED8BPS varchar(50) NULL,
     vchtypeID numeric(18,0) NULL,
     BlnBarcode numeric(18,0) NULL,
@@ -2185,7 +2190,24 @@ CREATE TABLE dbo.tblDeviceConfig (
     SixthFieldValQR varchar(200) NULL,
     SixthFieldLenQR varchar(200) NULL,
     QRCODEString varchar(max) NULL,
-    QRDeviceModel varchar(200) NULL
+    QRDeviceModel varchar(200) NULL,
+    blnWM numeric(18,0) NULL,
+    WMPort varchar(50) NULL,
+    WMBPS varchar(50) NULL,
+    WMDataBits varchar(50) NULL,
+    WMParity varchar(50) NULL,
+    WMStopBits varchar(50) NULL,
+    WMFlowControl varchar(50) NULL,
+    blnPoleDisplay numeric(18,0) NULL,
+    PolePort varchar(50) NULL,
+    PoleBPS varchar(50) NULL,
+    PoleDataBits varchar(50) NULL,
+    PoleParity varchar(50) NULL,
+    PoleStopBits varchar(50) NULL,
+    PoleFlowControl varchar(50) NULL,
+    PoleDisplayLines varchar(50) NULL,
+    PoleCharacterWidth varchar(50) NULL,
+    PoleTestMessage varchar(200) NULL
 )
 GO
 
