@@ -126,8 +126,6 @@ Partial Public Class frmItemMaster
                 tabRates.SelectedTab = ExistingBatch
             End If
             txtBatchCode.Enabled = Not MbatchEditMode
-            ' Batches of this mode are told apart by their expiry.
-            If strMode = clsBatchModes.BatchWithMultiMRPExpiry And tgsExpiry.Enabled Then tgsExpiry.Checked = True
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try

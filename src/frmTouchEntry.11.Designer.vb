@@ -731,7 +731,6 @@ Partial Class frmTouchEntry
         Me.TableLayoutPanelDCS4.Controls.Add(Me.cboSearchType, 0, 1)
         Me.TableLayoutPanelDCS4.Controls.Add(Me.lblQty, 1, 1)
         Me.TableLayoutPanelDCS4.Controls.Add(Me.dgvSubMenu, 0, 2)
-        Me.TableLayoutPanelDCS4.Controls.Add(Me.dgvSubMenu1, 7, 2)
         Me.TableLayoutPanelDCS4.Controls.Add(Me.Label3, 0, 3)
         Me.TableLayoutPanelDCS4.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanelDCS4.Location = New System.Drawing.Point(0, 0)

@@ -17,7 +17,7 @@ dotnet build src/InventoryBiz.vbproj -nologo -v:q -clp:ErrorsOnly
 dotnet build $T/InventoryBiz.Tests.vbproj -nologo -v:q -clp:ErrorsOnly
 RUNNER=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48*/xunit.console.exe | head -1)
 rc=0
-xvfb-run -a mono "$RUNNER" $T/bin/Debug/net48/InventoryBiz.Tests.dll -xml /tmp/ibiz-tests.xml -noshadow || rc=$?
+timeout 900 xvfb-run -a mono "$RUNNER" $T/bin/Debug/net48/InventoryBiz.Tests.dll -xml /tmp/ibiz-tests.xml -noshadow || rc=$?
 python3 - <<'PY'
 import xml.etree.ElementTree as E
 a = E.parse('/tmp/ibiz-tests.xml').getroot().find('assembly')

@@ -76,6 +76,7 @@ CREATE TABLE dbo.tblClientRegn (
     VersionUpdated varchar(50) NULL,
     VersionUpdatedDate datetime NULL,
     VersionupdateRequest numeric(18,0) NULL,
+    VersionupdateRequestDate datetime NULL,
     ReportUploadPaidStatus numeric(18,0) NULL,
     ReportUploadPaidDate datetime NULL,
     ReportUploadExpiryDate datetime NULL

@@ -35,6 +35,7 @@ CREATE TABLE dbo.tblLedger (
     LedgerNameUnicode nvarchar(300) NULL,
     StateID numeric(18,0) NULL,
     LedgerCode AS (LAliasName),
+    LedgerID AS (LID),
     CurrentBalance float NULL,
     OpBalance float NULL,
     TaxParameterType varchar(200) NULL,
@@ -1539,7 +1540,26 @@ CREATE TABLE dbo.tblReportXML (
     blnDontSplitItemToNextLine numeric(18,0) NULL,
     DesignData varchar(max) NULL,
     NoOfItems varchar(200) NULL,
-    PaperHeight varchar(200) NULL
+    PaperHeight varchar(200) NULL,
+    PaperWidth varchar(50) NULL,
+    LeftMargin varchar(50) NULL,
+    RightMargin varchar(50) NULL,
+    TopMargin varchar(50) NULL,
+    BottomMargin varchar(50) NULL,
+    DesignerHeight varchar(50) NULL,
+    ItemCaptionSize varchar(50) NULL,
+    ItemCaptionBold varchar(50) NULL,
+    blnItemLeftBorder varchar(50) NULL,
+    blnItemRightBorder varchar(50) NULL,
+    blnItemTopBorder varchar(50) NULL,
+    blnItemBottomBorder varchar(50) NULL,
+    TopBorder varchar(50) NULL,
+    BottomBorder varchar(50) NULL,
+    RightBorder varchar(50) NULL,
+    LeftBorder varchar(50) NULL,
+    HeaderHeight varchar(50) NULL,
+    FooterHeight varchar(50) NULL,
+    ItemHeight varchar(50) NULL
 )
 GO
 
@@ -1560,7 +1580,9 @@ CREATE TABLE dbo.tblAccVoucher (
     TaxAmt float NULL,
     blnHold numeric(18,0) NULL DEFAULT 0,
     CCID numeric(18,0) NULL,
-    DebitCredit float NULL,
+    DebitCredit varchar(50) NULL,
+    AdavancedMode varchar(50) NULL,
+    SalesTaxtype varchar(50) NULL,
     GrossAmt float NULL,
     BillTime datetime NULL,
     GSTType varchar(50) NULL,
@@ -2388,7 +2410,7 @@ GO
 CREATE TABLE dbo.tblOfferCumilativeItems (
     ID numeric(18,0) NULL,
     SalesValue float NULL,
-    TypeID numeric(18,0) NULL,
+    TypeID varchar(50) NULL,
     SaleQty float NULL,
     PointPerSaleValueQty float NULL,
     ItemCategoryID numeric(18,0) NULL,
@@ -2498,6 +2520,7 @@ CREATE TABLE dbo.tblItemStockCostCentre (
     ItemStockID numeric(18,0) NULL,
     ItemCode varchar(200) NULL,
     ItemName varchar(200) NULL,
+    Srate1 float NULL,
     Srate2 float NULL,
     Srate3 float NULL,
     Srate4 float NULL,
@@ -2673,10 +2696,49 @@ CREATE TABLE dbo.tblCustMnfDisc (
 GO
 
 CREATE TABLE dbo.tblBatchShift (
-    InvDate datetime NULL,
+    InvId numeric(18,0) NOT NULL PRIMARY KEY,
+    AutoNum numeric(18,0) NULL,
+    Prefix varchar(50) NULL,
     InvNo varchar(100) NULL,
+    InvDate datetime NULL,
+    BillTime datetime NULL,
     VchTYpeID numeric(18,0) NULL,
-    AutoNum numeric(18,0) NULL
+    CCID numeric(18,0) NULL,
+    SalesManID numeric(18,0) NULL,
+    RefNo varchar(100) NULL,
+    UserNarration varchar(500) NULL,
+    EffectiveDate datetime NULL,
+    BlnHold numeric(18,0) NULL,
+    Cancelled numeric(18,0) NULL,
+    PriceListID numeric(18,0) NULL,
+    ItemStockID numeric(18,0) NULL,
+    ItemID numeric(18,0) NULL,
+    Unit varchar(50) NULL,
+    ItemStockGroupId numeric(18,0) NULL,
+    BatchID numeric(18,0) NULL,
+    BatchUnique varchar(150) NULL,
+    BatchCode varchar(50) NULL,
+    MRP float NULL,
+    Prate float NULL,
+    Crate float NULL,
+    Srate1 float NULL,
+    Srate2 float NULL,
+    Srate3 float NULL,
+    Srate4 float NULL,
+    Srate5 float NULL,
+    Expirydate datetime NULL,
+    OldBatchUnique varchar(150) NULL,
+    OldBatchCode varchar(50) NULL,
+    OldMRP float NULL,
+    OldPrate float NULL,
+    OldCrate float NULL,
+    OldSrate1 float NULL,
+    OldSrate2 float NULL,
+    OldSrate3 float NULL,
+    OldSrate4 float NULL,
+    OldSrate5 float NULL,
+    OldExpirydate datetime NULL,
+    UserID numeric(18,0) NULL
 )
 GO
 
@@ -3265,6 +3327,68 @@ CREATE TABLE dbo.tblRoomCategory (
     Visible numeric(18,0) NULL,
     RoomType varchar(200) NULL,
     Amenities varchar(200) NULL
+)
+GO
+
+-- The online store tables as frmOnlineIntegration2 creates them on its load (with the columns
+-- it adds there); the online sales window reads them without that window having been opened.
+CREATE TABLE dbo.tblOnlineProducts (
+    UniqueID numeric(18,0) IDENTITY(1,1) NOT NULL,
+    ProductName varchar(max) NULL,
+    ProductType varchar(50) NULL,
+    VariationIDS varchar(max) NULL,
+    OnlineresponseID numeric(18,0) NULL,
+    SoftwareItemID numeric(18,0) NULL,
+    BlnUploaded numeric(18,0) NULL,
+    blnStoreRate numeric(18,0) NULL,
+    blninventory numeric(18,0) NULL
+)
+GO
+
+CREATE TABLE dbo.tblOnlineOrder (
+    Orderid numeric(18,0) NOT NULL PRIMARY KEY,
+    Number varchar(100) NULL,
+    order_key varchar(50) NULL,
+    date_created datetime NULL,
+    date_created_gmt datetime NULL,
+    total float NULL,
+    payment_method varchar(50) NULL,
+    payment_method_title varchar(50) NULL,
+    billing_first_name varchar(500) NULL,
+    billing_last_name varchar(500) NULL,
+    billing_company varchar(500) NULL,
+    billing_address_1 varchar(500) NULL,
+    billing_address_2 varchar(500) NULL,
+    billing_city varchar(50) NULL,
+    billing_state varchar(50) NULL,
+    billing_postcode varchar(50) NULL,
+    billing_country varchar(50) NULL,
+    billing_email varchar(50) NULL,
+    billing_phone varchar(50) NULL,
+    shipping_first_name varchar(500) NULL,
+    shipping_last_name varchar(500) NULL,
+    shipping_company varchar(500) NULL,
+    shipping_address_1 varchar(500) NULL,
+    shipping_address_2 varchar(500) NULL,
+    shipping_city varchar(500) NULL,
+    shipping_state varchar(50) NULL,
+    shipping_postcode varchar(50) NULL,
+    shipping_country varchar(50) NULL,
+    blnprocessedToOrder numeric(18,0) NULL,
+    blnprocessedToSales numeric(18,0) NULL,
+    ShippingTitle varchar(100) NULL,
+    Shippingcharge float NULL
+)
+GO
+
+CREATE TABLE dbo.tblOnlineOrderItem (
+    Orderid numeric(18,0) NULL,
+    ProductName varchar(200) NULL,
+    product_id numeric(18,0) NULL,
+    variation_id numeric(18,0) NULL,
+    quantity float NULL,
+    sku varchar(200) NULL,
+    price float NULL
 )
 GO
 
