@@ -607,7 +607,7 @@ Public Class clsItem
         Dim cn As New sqlControl
         ' The form constructor keeps the free texts as SQL literals (quotes doubled); the parameters
         ' take them plain.
-        Dim Plain = Function(ByVal s As String) Replace(s & "", "''", "'")
+        Dim Plain = Function(ByVal s As String) (s & "").Replace("''", "'")
         Try
             If blnEditMode = False Or ItemID <= 0 Then ItemID = GetMaxID("tblItemMaster", "ItemID", "", "")
             cn.BeginTrans = True
@@ -688,7 +688,7 @@ Public Class clsItem
                     ' A new stock group with the next batch number; the base row carries the unit name and
                     ' empty packet and box links, as the batch window writes it.
                     Batch.ItemStockGroupID = GetMaxID("tblItemStock", "ItemStockGroupId", "", "")
-                    cn.AddParam("@BatchUnique", Replace(Batch.BatchCode, "'", ""))
+                    cn.AddParam("@BatchUnique", Batch.BatchCode.Replace("'", ""))
                     cn.AddParam("@BatchCode", Batch.BatchCode)
                     cn.AddParam("@Expirydate", DateAdd(DateInterval.Year, 1, Date.Today))
                     cn.AddParam("@Unit1", Unit)

@@ -288,7 +288,7 @@ Partial Public Class frmItemBatch
             ' The next id is the table maximum plus one. On an empty table Max is NULL, Val gives
             ' 0, and the loop below supplies a starting id.
             db.Open("Select Max(BatchID) + 1 as BatchID From tblItemStock ")
-            If Not db.eof Then lngBatchID = Val(db("BatchID"))
+            If Not db.eof Then lngBatchID = Val(db("BatchID") & "")
             ' When auto-numbering is on, the user is asked until a positive number is entered.
             ' Cancel or non-numeric input gives 0 and asks again.
             Do While lngBatchID <= 0

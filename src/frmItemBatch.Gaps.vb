@@ -27,7 +27,7 @@ Partial Public Class frmItemBatch
             ' rates, purchase rate tax-inclusive or not).
             Dim db As New sqlControl
             db.AddParam("@ItemID", ItemID)
-            db.Open("Select i.ItemID,i.ItemCode,i.ItemName,isnull(i.BatchMode,'') as BatchMode,isnull(i.unitid,0) as unitid,isnull(i.Unit,'') as Unit,isnull(t.RateInclusivePurchase,0) as RateInclusivePurchase,isnull(t.IGSTTaxPer,isnull(h.IGSTTaxPer,0)) as IGSTTaxPer,isnull(t.VAT,0) as VAT from tblItemMaster i left join tblHSNCode h on i.HSNID=h.HSNID left join tblTaxClass t on h.TaxClassID=t.TaxClassID where i.ItemID=@ItemID")
+            db.Open("Select i.ItemID,i.ItemCode,i.ItemName,isnull(i.BatchMode,'') as BatchMode,isnull(i.unitid,0) as unitid,isnull(i.Unit,'') as Unit,isnull(t.RateInclusivePurchase,0) as RateInclusivePurchase,isnull(t.IGSTTaxPer,0) as IGSTTaxPer,isnull(t.VAT,0) as VAT from tblItemMaster i left join tblHSNCode h on i.HSNID=h.HSNID left join tblTaxClass t on h.TaxClassID=t.TaxClassID where i.ItemID=@ItemID")
             If db.eof Then
                 MessageBox.Show("Item not found.", My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
@@ -110,6 +110,7 @@ Partial Public Class frmItemBatch
             txtPacketBatchCode.Enabled = Not MblnEditMode
             txtBoxBatchCode.Enabled = Not MblnEditMode
             btnDelete.Enabled = MblnEditMode
+            mblnPlaceCursor = True
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
@@ -186,8 +187,14 @@ Partial Public Class frmItemBatch
         End Try
     End Sub
 
+    ''' <summary>Set by Loadwindow; the first activation afterwards places the cursor.</summary>
+    Private mblnPlaceCursor As Boolean
+
     Private Sub frmItemBatch_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        ' The batch code box takes the cursor for a new batch, the purchase rate for an edit.
+        ' The batch code box takes the cursor for a new batch, the purchase rate for an edit; later
+        ' activations (after a message) leave the cursor where it was put.
+        If Not mblnPlaceCursor Then Exit Sub
+        mblnPlaceCursor = False
         If txtBatchCode.Enabled And txtBatchCode.Visible Then
             txtBatchCode.Focus()
         ElseIf txtPrate.Enabled And txtPrate.Visible Then
@@ -282,6 +289,9 @@ Partial Public Class frmItemBatch
             myItemDetails.Prate = txtPrate.Text
             myItemDetails.MRP = txtMRP.Text
             myItemDetails.Status = IIf(MblnEditMode, "Edited", "Saved")
+            ' The batch now exists, so closing does not run the new-batch duplicate check on it.
+            MblnEditMode = True
+            lblBatchCode.Tag = GroupID
             NotifyIcon("Batch", "Batch " & txtBatchCode.Text & " saved", 3000)
             Me.Close()
         Catch ex As Exception

@@ -210,9 +210,8 @@ Partial Public Class frmItemMaster
             End If
 
             dgvBatchDetails.Columns("ItemStockID").Visible = False
-            ' The alias is ItemStockGroupId; lookup by column name ignores case, so this spelling
-            ' still finds it.
-            dgvBatchDetails.Columns("ItemStockGroupID").Visible = False
+            ' Spelt as the query names it: Mono's lookup by column name minds case.
+            dgvBatchDetails.Columns("ItemStockGroupId").Visible = False
 
             ' Without price lists only MRP and Srate1 stay visible. Pricelist(n, 0) is a header
             ' and Pricelist(n, 2) is "1" to show or "0" to hide; row 5 labels MRP and row 0 labels

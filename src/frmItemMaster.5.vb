@@ -241,7 +241,7 @@ Partial Public Class frmItemMaster
             ' Only a cell whose value is "Edit" opens the batch window. The row supplies
             ' ItemStockGroupID and the item ID comes from txtItemCode.Tag.
             If str = "Edit" Then
-                frmItemBatch.Loadwindow(True, CInt(Val(dgvBatchDetails.CurrentRow.Cells("ItemStockGroupID").Value.ToString)), CInt(Val(txtItemCode.Tag)))
+                frmItemBatch.Loadwindow(True, CInt(Val(dgvBatchDetails.CurrentRow.Cells("ItemStockGroupId").Value.ToString)), CInt(Val(txtItemCode.Tag)))
                 ' ShowDialog is modal, so FILLBATCHCODE(0) refreshes the batch grid only after the
                 ' batch window closes.
                 frmItemBatch.ShowDialog()

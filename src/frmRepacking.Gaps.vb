@@ -224,7 +224,11 @@ Partial Public Class frmRepacking
     ''' through Sp_InsertItemStock. An edited voucher is rewritten under its own id. holdType is
     ''' "Hold" or "Cancel" for a held or cancelled voucher, whose stock is not posted.
     ''' </summary>
-    Private Async Function SaveToDatabase(ByVal holdType As String) As Task(Of Boolean)
+    Private Function SaveToDatabase(ByVal holdType As String) As Task(Of Boolean)
+        Return Task.FromResult(SaveVoucher(holdType))
+    End Function
+
+    Private Function SaveVoucher(ByVal holdType As String) As Boolean
         Dim db As New sqlControl
         Try
             If mytrans.MParentVchTypeID = 20 And DGVItem.RowCount > 0 AndAlso CountLines(DGVItem) = 0 Then
@@ -310,11 +314,6 @@ Partial Public Class frmRepacking
             If Not mblnNoStartTrans Then db.CommitTrans = True
             writeuserlog(IIf(blnEdit, UserActivity.UpdateEntry, UserActivity.new_Entry), IIf(blnEdit, "Update", "New"), "", txtvchnoPrefix.Text & txtVchNo.Text, mytrans.MVchTypeID, mytrans.MParentVchTypeID, txtVchNo.Text, lngInvID, mytrans.MVchType)
             NotifyIcon(mytrans.MVchType, "Voucher " & txtvchnoPrefix.Text & txtVchNo.Text & " saved", 3000)
-            If lngHold = 0 And lngCancel = 0 And (mytrans.BLNPRINTIMMEDIATELY Or mytrans.BLNPRINTCONFIRMATION) Then
-                If mytrans.BLNPRINTIMMEDIATELY OrElse MsgBox("Do you want to print?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
-                    Await ShowWindowsPrint(False)
-                End If
-            End If
             Return True
         Catch ex As Exception
             If Not mblnNoStartTrans Then db.RollbackTrans = True
@@ -521,7 +520,7 @@ Partial Public Class frmRepacking
     Private Async Function ShowWindowsPrint(ByVal BlnTestPrint As Boolean) As Task
         Try
             Dim blnNewTemplate As Boolean = False
-            Dim strTemplate As String = Path.Combine(Path.GetTempPath(), "Report1.rdlc")
+            Dim strTemplate As String = "C:\DCSData\Report1.rdlc"
             Dim ReportName As String = cmbPrintScheme1.Text
             Dim q As New sqlControl
             q.AddParam("@VchTypeID", mytrans.MVchTypeID)
@@ -534,6 +533,9 @@ Partial Public Class frmRepacking
             Else
                 File.WriteAllText(strTemplate, strXml)
             End If
+            ' As in the purchase window: printing follows the voucher type's print settings; a test
+            ' print always prints.
+            If Not (mytrans.BLNPRINTCONFIRMATION Or mytrans.BLNPRINTIMMEDIATELY Or BlnTestPrint Or mytrans.BLNSHOWPREVIEW) Then Exit Function
             Dim intCopies As Integer = Math.Max(1, mytrans.IntPrintCopies)
             For i As Integer = 1 To intCopies
                 If intCopies > 1 And mytrans.BLNPRINTCONFIRMATION Then

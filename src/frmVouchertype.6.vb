@@ -419,8 +419,8 @@ Partial Public Class frmVouchertype
             Next
             DvgGeneralSetting.AllowUserToAddRows = False
 
-            ' Column 0 carries the key only, so it is hidden and given no width.
-            DvgGeneralSetting.Columns(0).Width = 0
+            ' Column 0 carries the key only, so it is hidden and given the least width allowed.
+            DvgGeneralSetting.Columns(0).Width = DvgGeneralSetting.Columns(0).MinimumWidth
             DvgGeneralSetting.Columns(0).Visible = False
             DvgGeneralSetting.Columns(1).Width = 200
             Dim varPVchtypeID As Long = VchtypeID

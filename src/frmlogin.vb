@@ -2,9 +2,9 @@
 ''' Login to the open company: the user name and password are checked against tblUserMaster as
 ''' frmUser and frmChangePassword store them, and the user's group (tblUserGroupMaster) gives the
 ''' access string. A login fills the user fields of DCSApp, the date and the financial year,
-''' writes the user log, sets the edition features and voucher types and builds the menus. Shown
-''' as a dialog at start; after LOGOUT and from the status bar it is shown on its own. The company
-''' name opens frmServerName to log in to another company.
+''' writes the user log, sets the edition features and voucher types and, with the main window
+''' open, rebuilds the menus. Shown as a dialog at start; after LOGOUT and from the status bar
+''' it is shown on its own. The company name opens frmServerName to log in to another company.
 ''' </summary>
 Public Class frmlogin
 
@@ -93,7 +93,8 @@ Public Class frmlogin
             Dim clsFeat As New clsfeaturecontrol
             clsFeat.SetFeatures()
             inittblvchtype()
-            frmExplorer.InitExplorer()
+            ' At start the menus are built once the main window has shown frmExplorer (MyApplication).
+            If Application.OpenForms("frmExplorer") IsNot Nothing Then frmExplorer.InitExplorer()
             frmMDIParent.TSSLUser.Text = DCSApp.UserName
             frmMDIParent.tsslCompany.Text = DCSApp.CompanyName
             frmMDIParent.TSSLServerName.Text = DCSApp.SqlServerName

@@ -21,10 +21,10 @@ CREATE TABLE dbo.tblCompany (
     CDKEY varchar(50) NULL,
     [Lock] varchar(200) NULL,
     AuthCode varchar(200) NULL,
-    EXPIRY datetime NULL,
+    EXPIRY varchar(50) NULL,
     SoftwareType varchar(50) NULL,
     ActiveAMCKey varchar(200) NULL,
-    AMCExpirydate datetime NULL,
+    AMCExpirydate varchar(50) NULL,
     AMCregCode varchar(200) NULL,
     AMCAuthCode varchar(200) NULL,
     AMCCharges varchar(50) NULL,
@@ -62,7 +62,7 @@ CREATE TABLE dbo.tblClientRegn (
     HDS varchar(200) NULL,
     CPS varchar(200) NULL,
     MBS varchar(200) NULL,
-    AMCExpirydate datetime NULL,
+    AMCExpirydate varchar(50) NULL,
     AMCRequest numeric(18,0) NULL,
     PaymentRequest numeric(18,0) NULL,
     ReregistrationRequest numeric(18,0) NULL,
@@ -101,6 +101,6 @@ GO
 
 -- The demo company: its CompanyCode is the name of its database (03_IBizNexeraDemo.sql).
 -- Same values as the first-install row of MakeSureDefaultCompanyExists; no registration data.
-INSERT INTO dbo.tblCompany (CompanyID, CompanyCode, CompanyName, [Lock], Application, ApplicationID, ClientID)
-VALUES (101, 'IBizNexeraDemo', 'IBizNexeraDemo', '0', 'Nexra', 101, '')
+INSERT INTO dbo.tblCompany (CompanyID, CompanyCode, CompanyName, [Lock], Application, ApplicationID, ClientID, CDKEY, EXPIRY, AMCExpirydate, ActiveAMCKey)
+VALUES (101, 'IBizNexeraDemo', 'IBizNexeraDemo', '0', 'Nexra', 101, '', '', '', '', '')
 GO

@@ -10,11 +10,13 @@ Namespace My
         ''' <summary>
         ''' The start before the main window: splash, SQL login check, settings, server and company
         ''' (frmServerName, which also runs ProcessRegistration for the chosen company), then the
-        ''' login (frmlogin: user, SetFeatures, inittblvchtype and the menus). Closing either window
-        ''' without a choice ends the program. OnCreateMainForm then opens frmMDIParent.
+        ''' login (frmlogin: user, SetFeatures, inittblvchtype). Closing either window without a
+        ''' choice ends the program. OnCreateMainForm then opens frmMDIParent, and the menus are
+        ''' built once it has loaded.
         ''' </summary>
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
             Try
+                Dim SplashShownAt As Date = Now
                 frmSplash.Show()
                 Application.DoEvents()
 
@@ -27,6 +29,11 @@ Namespace My
                 GetAllAppSettingsFromFile()
                 DCSApp.StrComputerName = My.Computer.Name
                 DCSApp.Strlanguage = "English"
+                ' The splash stays up for the framework's minimum display time.
+                Do While (Now - SplashShownAt).TotalMilliseconds < MinimumSplashScreenDisplayTime
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(50)
+                Loop
                 frmSplash.Close()
 
                 If frmServerName.ShowDialog() <> DialogResult.OK Then
@@ -37,10 +44,19 @@ Namespace My
                     e.Cancel = True
                     Exit Sub
                 End If
+                AddHandler frmMDIParent.Load, AddressOf MainForm_Load
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, My.Settings.MainProductName)
                 e.Cancel = True
             End Try
+        End Sub
+
+        ''' <summary>
+        ''' Runs after frmMDIParent's own Load has shown frmExplorer, whose grid then has its size:
+        ''' the explorer builds the menus.
+        ''' </summary>
+        Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs)
+            frmExplorer.InitExplorer()
         End Sub
     End Class
 End Namespace

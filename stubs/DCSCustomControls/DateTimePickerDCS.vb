@@ -36,6 +36,24 @@ Public Class DateTimePickerDCS
         End Set
     End Property
 
+    ' Text set to a date's text (the forms assign a date read from the database) is read as a
+    ' date, and empty text resets the value, as the Windows picker does; Mono's picker takes only
+    ' text in its own display format.
+    Public Overrides Property Text As String
+        Get
+            Return MyBase.Text
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing OrElse value = "" Then
+                Me.Value = Date.Now
+            ElseIf IsDate(value) Then
+                Me.Value = CDate(value)
+            Else
+                MyBase.Text = value
+            End If
+        End Set
+    End Property
+
     Protected Overrides Sub OnEnter(ByVal e As EventArgs)
         mBackColor = Me.BackColor
         mForeColor = Me.ForeColor
