@@ -39,7 +39,7 @@ Partial Public Class frmcashDesk
     ''' life of the form instance.
     ''' </summary>
     Dim MblnEditMode As Boolean
-    Dim MstrMOP As String
+    Dim MstrMOP As String = ""
     ''' <summary>
     ''' VB.NET applies the As clause to every name in the list, so cn and rs are both sqlControl.
     ''' Neither is a Variant or Object as it would be in older VB.

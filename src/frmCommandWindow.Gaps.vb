@@ -678,4 +678,16 @@ Partial Public Class frmCommandWindow
     End Sub
 #End Region
 
+    ''' <summary>
+    ''' Creates in a fresh company database the procedures, triggers, views and functions that
+    ''' the maintenance buttons create; views are made twice, since some read views made after them.
+    ''' </summary>
+    Friend Sub CreateDatabaseObjects()
+        BtnSp_Click()
+        btnVoucher_Click(Me, EventArgs.Empty)
+        cmdUpdateDatabase_Click(Me, EventArgs.Empty)
+        btnViews_Click(Me, EventArgs.Empty)
+        btnViews_Click(Me, EventArgs.Empty)
+    End Sub
+
 End Class

@@ -212,7 +212,8 @@ Partial Public Class frmItemMaster
     Private Sub loadgeneralsettings()
         Dim GeneralSetting As String
         Try
-
+            ' Load runs this before anything else has given the field rs its sqlControl.
+            rs = New sqlControl
             rs.Open("select GeneralSettings from tblVchType where VchTypeId=502")
             ' Cleared first so that repeated calls do not add the modes twice.
             cmbBatchMode.Items.Clear()

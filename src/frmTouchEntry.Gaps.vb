@@ -169,15 +169,19 @@ Partial Class frmTouchEntry
                 Dim dblRateAfter As Double = dblRateRow - dblRateRow * Val(dgvItem.Item(cRateDiscPer, i).Value & "") / 100
                 Dim dblTaxPerRow As Double = IIf(intCalc = 0, 0, Val(dgvItem.Item(ctaxPer, i).Value & ""))
                 Dim dblCessPer As Double = IIf(intCalc = 2, Val(dgvItem.Item(cCCessPer, i).Value & ""), 0)
+                Dim dblRateEx As Double = dblRateRow
                 Dim strIncl As String = (dgvItem.Item(cRateinclusive, i).Value & "").ToUpper
-                If strIncl = "YES" OrElse Val(strIncl) = 1 Then dblRateAfter = GetRateExclusive(dblRateAfter, dblTaxPerRow + dblCessPer, 0, 0, 0, 0)
+                If strIncl = "YES" OrElse Val(strIncl) = 1 Then
+                    dblRateEx = GetRateExclusive(dblRateRow, dblTaxPerRow + dblCessPer, 0, 0, 0, 0)
+                    dblRateAfter = GetRateExclusive(dblRateAfter, dblTaxPerRow + dblCessPer, 0, 0, 0, 0)
+                End If
                 dgvItem.Item(CSlNo, i).Value = i + 1
                 dblQtyTotal += dblQtyRow + Val(dgvItem.Item(cFree, i).Value & "")
                 Dim dblGrossRow As Double = dblRateAfter * dblQtyRow
                 dgvItem.Item(cGrossAmt, i).Value = Format(dblGrossRow, DCSApp.GBizAmtClc)
                 dgvItem.Item(cRateDiscPer, i).Tag = dblQtyRow * dblRateRow * Val(dgvItem.Item(cRateDiscPer, i).Value & "") / 100
                 dblRateDiscTotal += Val(dgvItem.Item(cRateDiscPer, i).Tag)
-                dblGross += dblRateRow * dblQtyRow
+                dblGross += dblRateEx * dblQtyRow
                 dblAfterRateDisc += dblGrossRow
                 ' Percent drives the amount; an amount alone gives the percent back.
                 If Val(dgvItem.Item(cDiscPer, i).Value & "") > 0 Then

@@ -48,7 +48,7 @@ Partial Public Class frmcashDesk
             cmbBankTransferLedger.Enabled = Not chkLockbankedger.Checked
 
             ' A mixed bill can start on the card amount instead of cash.
-            If blnLoad AndAlso MstrMOP IsNot Nothing AndAlso MstrMOP.ToUpper = "MIXED" AndAlso chkFocustoCard.Checked AndAlso chkcard.Checked Then txtCard.Focus()
+            If blnLoad AndAlso MstrMOP.ToUpper = "MIXED" AndAlso chkFocustoCard.Checked AndAlso chkcard.Checked Then txtCard.Focus()
 
             If blnSave Then
                 Dim strSetting As String = ""
@@ -99,8 +99,7 @@ Partial Public Class frmcashDesk
     End Sub
 
     Private Sub txtCash_TextChanged(sender As Object, e As EventArgs) Handles txtCash.TextChanged
-        ' Nothing is worked out before Loadwindow has set the mode of payment.
-        If MstrMOP IsNot Nothing Then calcBalance()
+        calcBalance()
     End Sub
 
     Private Sub txtCash_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCash.KeyDown
@@ -113,7 +112,7 @@ Partial Public Class frmcashDesk
 
     Private Sub txtCredit_TextChanged(sender As Object, e As EventArgs) Handles txtCredit.TextChanged
         ' calcBalance writes this box itself, so only a typed amount recalculates.
-        If MstrMOP IsNot Nothing AndAlso Me.ActiveControl Is txtCredit Then calcBalance()
+        If Me.ActiveControl Is txtCredit Then calcBalance()
     End Sub
 
     Private Sub txtCardNo_TextChanged(sender As Object, e As EventArgs) Handles txtCardNo.TextChanged
@@ -126,7 +125,7 @@ Partial Public Class frmcashDesk
     End Sub
 
     Private Sub txtUSD_TextChanged(sender As Object, e As EventArgs) Handles txtUSD.TextChanged, txtSAR.TextChanged, txtBHD.TextChanged, txtAED.TextChanged
-        If MstrMOP IsNot Nothing Then calcCurrency()
+        calcCurrency()
     End Sub
 #End Region
 

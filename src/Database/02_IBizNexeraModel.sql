@@ -4,8 +4,9 @@
 -- the seed rows of a new installation. Tables and columns follow the SQL of the program
 -- (../../shared/gaps/schema-inventory.txt); flags are numeric(18,0), amounts float, ids
 -- numeric(18,0) taken from GetMaxID (MAX+1) except where the program relies on IDENTITY.
--- Views, procedures and triggers that the program's own "Update database" routine
--- (frmCommandWindow) creates are not here; that routine adds them.
+-- Views, procedures, functions and triggers that the program creates itself are not here: the
+-- command window's maintenance routines add them (frmCommandWindow: Update database, Views,
+-- Critical update, Voucher), except GetMaxID, CheckIntegrity* and OpeningStock below.
 CREATE DATABASE IBizNexeraModel
 GO
 USE IBizNexeraModel
@@ -1649,7 +1650,7 @@ CREATE TABLE dbo.tblOffer (
     OfferName varchar(200) NULL,
     TargetPoints float NULL,
     DiscountAmount float NULL,
-    WhatToDoOntarget float NULL,
+    WhatToDoOntarget varchar(200) NULL,
     blnSaleCateWise numeric(18,0) NULL,
     PointsValue float NULL,
     MaxRedeemablePoints float NULL,
@@ -2927,7 +2928,7 @@ CREATE TABLE dbo.tblEwayBill (
     transMode varchar(200) NULL,
     vehicleType varchar(200) NULL,
     transDistance varchar(200) NULL,
-    transporterId numeric(18,0) NULL,
+    transporterId varchar(200) NULL,
     transporterName varchar(200) NULL,
     transDocNo varchar(200) NULL,
     transDocDate datetime NULL,

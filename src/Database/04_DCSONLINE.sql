@@ -38,7 +38,13 @@ CREATE TABLE dbo.tblClientDetails (
     VersionUpdatedDate datetime NULL,
     OutstandAmount float NULL,
     OutstandDetails varchar(max) NULL,
-    PaymentResponses varchar(max) NULL
+    PaymentResponses varchar(max) NULL,
+    WarningNote varchar(500) NULL,
+    ComputerName varchar(200) NULL,
+    RegCode varchar(200) NULL,
+    PurchaseDate datetime NULL,
+    Status varchar(200) NULL,
+    serverCDkey varchar(50) NULL
 )
 GO
 

@@ -44,6 +44,11 @@ Namespace My
                     e.Cancel = True
                     Exit Sub
                 End If
+                If GetTableValue("sys.views", "name", " where name='vwstockqty'") = "" Then
+                    Dim frm As New frmCommandWindow
+                    frm.CreateDatabaseObjects()
+                    frm.Dispose()
+                End If
                 AddHandler frmMDIParent.Load, AddressOf MainForm_Load
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, My.Settings.MainProductName)

@@ -5,6 +5,10 @@ Public Class UserLogTests
     <Fact>
     Public Sub AnActivityIsLoggedWithItsUserAndWindow()
         Dim session As MyApplication = DCSApp
+        ' A fresh company gets the log procedure from the program's update routine, as at the start.
+        If GetTableValue("sys.views", "name", " where name='vwstockqty'") = "" Then
+            Dialogs.Watch(Sub() Call New frmCommandWindow().CreateDatabaseObjects())
+        End If
         Try
             DCSApp.strUserID = 1
             DCSApp.StrComputerName = "TESTPC"
