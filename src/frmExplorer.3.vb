@@ -35,7 +35,7 @@ Partial Public Class frmExplorer
         DGVExplorer.Columns.Clear()
         DGVExplorer.Columns.Add(dg)
         db = New DataGridViewButtonColumn
-        db.Width = 0
+        db.Width = db.MinimumWidth
         db.Visible = False
         DGVExplorer.Columns.Add(db)
         DGVExplorer.DataSource = Nothing

@@ -98,7 +98,6 @@ Partial Public Class frmItemMaster
                     frmItemBatch.ShowDialog()
                 End If
                 ClearControl()
-                If txtItemName.Enabled = True And txtItemName.Visible = True Then txtItemName.Focus()
             Else
                 Me.Close()
             End If

@@ -75,7 +75,7 @@ Partial Public Class frmItemMaster
     Dim MblnEditMode As Boolean
     'temp variable
     Dim cn As sqlControl
-    Dim rs As New sqlControl
+    Dim rs As sqlControl
 
     ''' <summary>
     ''' Both flags start False like any Boolean field. They keep their last value for the whole life

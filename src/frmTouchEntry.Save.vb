@@ -115,7 +115,9 @@ Partial Class frmTouchEntry
             If intHold = 0 AndAlso mytrans.BLNImportOnly = False AndAlso (mytrans.MParentVchTypeID = 1 Or mytrans.MParentVchTypeID = 3) _
                 AndAlso (mytrans.BLNCASHDESK Or strMOP = "MIXED") AndAlso (strMOP = "CASH" Or strMOP = "CARD" Or strMOP = "MIXED") Then
                 DCSApp.CashDeskSettings = AppSettingsManage("CASHDESKSETTINGS", False, "")
-                obCashDesk = New clsCashDesk(mytrans.MVchTypeID, mytrans.BlnEditMode, Val(txtVchNo.Tag & ""), cmbMOP.Text, txtpartyName.Text, Val(txtpartyName.Tag & ""), "Touch", Val(lblBalance.Text), txtMobileNo.Text, mytrans.MParentVchTypeID, mytrans.defcardledgerid)
+                ' A walk-in customer tenders against the cash customer ledger (101; 100 on returns).
+                Dim lngDeskParty As Long = IIf(Val(txtpartyName.Tag & "") > 0, Val(txtpartyName.Tag & ""), IIf(mytrans.MParentVchTypeID = 3, 100, 101))
+                obCashDesk = New clsCashDesk(mytrans.MVchTypeID, mytrans.BlnEditMode, Val(txtVchNo.Tag & ""), cmbMOP.Text, txtpartyName.Text, lngDeskParty, "Touch", Val(lblBalance.Text), txtMobileNo.Text, mytrans.MParentVchTypeID, mytrans.defcardledgerid)
                 frmcashDesk.Loadwindow(obCashDesk, mytrans.LED8_BlnPoleDisplayEnabled, mytrans.LED8_Port, mytrans.LED8_BitPerSecond)
                 If frmcashDesk.ShowDialog(Me) <> DialogResult.OK Then Return False
             End If

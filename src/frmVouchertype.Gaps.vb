@@ -143,6 +143,8 @@ Partial Public Class frmVouchertype
     ''' </summary>
     Private Sub setGridWidth(ByVal IntPVchTypeId As Integer)
         Try
+            ' Saving joins every row's width, so the grid has no new-row line.
+            DgvColWidth.AllowUserToAddRows = False
             DgvColWidth.Rows.Clear()
             For Each col As String In GridColumns(IntPVchTypeId)
                 Dim kv() As String = Split(col, "=")

@@ -3839,7 +3839,7 @@ GO
 -- The administrator: user group 1 and user 1 pass every permission check (CheckUserPermission).
 -- PWD 'ADMIN' is the factory password as the code treats it (frmChangePassword, the update
 -- routine): it stands for "admin" and is replaced by its encrypted form once changed.
-INSERT INTO dbo.tblUserGroupMaster (ID, GroupName, AccessLevel, UserID, SystemName) VALUES (1, 'ADMINISTRATOR', '', 1, '')
+INSERT INTO dbo.tblUserGroupMaster (ID, GroupName, AccessLevel, UserID, SystemName) VALUES (1, 'ADMIN', '', 1, '')
 GO
 INSERT INTO dbo.tblUserMaster (UserID, UserName, PWD, GroupID, HintQuestion, ID, UserLedgerID, Status, SystemName)
 VALUES (1, 'ADMIN', 'ADMIN', 1, '', 1, 0, 1, '')

@@ -40,14 +40,14 @@ Namespace My
                     e.Cancel = True
                     Exit Sub
                 End If
-                If frmlogin.ShowDialog() <> DialogResult.OK Then
-                    e.Cancel = True
-                    Exit Sub
-                End If
                 If GetTableValue("sys.views", "name", " where name='vwstockqty'") = "" Then
                     Dim frm As New frmCommandWindow
                     frm.CreateDatabaseObjects()
                     frm.Dispose()
+                End If
+                If frmlogin.ShowDialog() <> DialogResult.OK Then
+                    e.Cancel = True
+                    Exit Sub
                 End If
                 AddHandler frmMDIParent.Load, AddressOf MainForm_Load
             Catch ex As Exception

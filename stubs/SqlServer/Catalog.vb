@@ -1,5 +1,5 @@
 ' Stands in for SQL Server's catalog: column types for the translator, procedure parameters, and the system
-' views the program queries (sys.tables, sys.views, sysobjects, sys.columns, sys.databases,
+' views the program queries (sys.tables, sys.views, sysobjects, sys.columns, sys.databases, sys.partitions,
 ' INFORMATION_SCHEMA.*), all computed from MariaDB's information_schema.
 Imports System.Collections.Concurrent
 Imports MySqlConnector
@@ -233,6 +233,14 @@ Public Class Catalog
                         "FROM information_schema.SCHEMATA WHERE SCHEMA_NAME NOT IN ('information_schema', 'mysql', 'performance_schema', 'sys', 'tds') AND LEFT(SCHEMA_NAME, 8) <> 'tds_bak_'"
                 End If
             Case "schemas" : If isSys Then Return "SELECT 'dbo' AS name, 1 AS schema_id, 1 AS principal_id"
+            Case "partitions"
+                ' One partition per table: index 1 (clustered) with a primary key, else 0 (heap); rows as MariaDB counts them.
+                If isSys Then
+                    Return "SELECT " & tableId & " AS partition_id, " & tableId & " AS object_id, " & tableId & " AS hobt_id, 1 AS partition_number, " &
+                        "IF(EXISTS (SELECT 1 FROM information_schema.TABLE_CONSTRAINTS c WHERE c.TABLE_SCHEMA = t.TABLE_SCHEMA AND c.TABLE_NAME = t.TABLE_NAME AND c.CONSTRAINT_TYPE = 'PRIMARY KEY'), 1, 0) AS index_id, " &
+                        "IFNULL(TABLE_ROWS, 0) AS `rows`, 0 AS data_compression, 'NONE' AS data_compression_desc " &
+                        "FROM information_schema.TABLES t WHERE TABLE_SCHEMA = " & d & " AND TABLE_TYPE = 'BASE TABLE'"
+                End If
         End Select
         Return Nothing
     End Function

@@ -17,6 +17,8 @@ Partial Public Class Translator
     ''' <summary>Set while writing a MariaDB stored program: T-SQL variables become its local variables.</summary>
     Private native As RoutineContext
     Private ReadOnly scopes As New List(Of List(Of TRef))
+    ''' <summary>Derived tables whose column types are being worked out (a guard against cycles).</summary>
+    Private ReadOnly typing As New HashSet(Of QuerySpecification)
 
     Public Class ColumnHints
         Inherits List(Of String)
@@ -303,18 +305,23 @@ Partial Public Class Translator
     Private Function RefColumnType(t As TRef, col As String) As String
         If t.Derived IsNot Nothing Then
             Dim qs = FirstSpec(t.Derived)
-            If qs Is Nothing Then Return Nothing
-            For Each el In qs.SelectElements.OfType(Of SelectScalarExpression)()
-                Dim nm = If(el.ColumnName?.Value, TryCast(el.Expression, ColumnReferenceExpression)?.MultiPartIdentifier?.Identifiers.Last().Value)
-                If String.Equals(nm, col, StringComparison.OrdinalIgnoreCase) Then
-                    PushScope(qs.FromClause?.TableReferences)
-                    Try
-                        Return KindName(Kind(el.Expression))
-                    Finally
-                        PopScope()
-                    End Try
-                End If
-            Next
+            ' A column its own tables lack would lead back here (select x from (select isnull(x,'') as x from t) d).
+            If qs Is Nothing OrElse Not typing.Add(qs) Then Return Nothing
+            Try
+                For Each el In qs.SelectElements.OfType(Of SelectScalarExpression)()
+                    Dim nm = If(el.ColumnName?.Value, TryCast(el.Expression, ColumnReferenceExpression)?.MultiPartIdentifier?.Identifiers.Last().Value)
+                    If String.Equals(nm, col, StringComparison.OrdinalIgnoreCase) Then
+                        PushScope(qs.FromClause?.TableReferences)
+                        Try
+                            Return KindName(Kind(el.Expression))
+                        Finally
+                            PopScope()
+                        End Try
+                    End If
+                Next
+            Finally
+                typing.Remove(qs)
+            End Try
             Return Nothing
         End If
         If t.Table Is Nothing Then Return Nothing
@@ -895,8 +902,15 @@ Partial Public Class Translator
         If p.Subquery IsNot Nothing Then
             Dim inner = Em(p.Subquery.QueryExpression)
             Dim qs = FirstSpec(p.Subquery.QueryExpression)
-            ' MariaDB has no LIMIT inside IN (subquery); a derived table around it is allowed.
-            If qs IsNot Nothing AndAlso qs.TopRowFilter IsNot Nothing Then inner = "SELECT * FROM (" & inner & ") AS tds_in"
+            ' MariaDB has no LIMIT inside IN (subquery). TOP 1 becomes a scalar subquery, read when a row
+            ' exists, which may refer to outer columns; another TOP a derived table (which may not).
+            If qs IsNot Nothing AndAlso qs.TopRowFilter IsNot Nothing Then
+                If qs Is p.Subquery.QueryExpression AndAlso Unparen(qs.TopRowFilter.Expression) = "1" Then
+                    inner = "SELECT (" & inner & ") FROM DUAL WHERE EXISTS (" & inner & ")"
+                Else
+                    inner = "SELECT * FROM (" & inner & ") AS tds_in"
+                End If
+            End If
             sb.Append(inner)
         Else
             Dim isDate = Kind(p.Expression) = "D"
