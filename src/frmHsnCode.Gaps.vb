@@ -11,7 +11,7 @@ Partial Public Class frmHsnCode
         Dim slabs(3) As String
         For i As Integer = 1 To 4
             slabs(i - 1) = Val(dgvTaxDetails.Item("StartSB" & i, Currow).Value & "") & "<->" &
-                           Val(dgvTaxDetails.Item("EndSB" & i, Currow).Value & "") & "<->" &
+                           Val(dgvTaxDetails.Item("ENDSB" & i, Currow).Value & "") & "<->" &
                            Val(dgvTaxDetails.Item("TaxClassID" & i, Currow).Value & "")
         Next
         Return String.Join("//", slabs)

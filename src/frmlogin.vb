@@ -90,6 +90,7 @@ Public Class frmlogin
 
             writeuserlog(UserActivity.LoggedIn, DCSApp.UserName, "", DCSApp.UserName + " has logged in", 0, 0, DCSApp.UserName, 0, "Login")
 
+            LoadCompanySettings()
             Dim clsFeat As New clsfeaturecontrol
             clsFeat.SetFeatures()
             inittblvchtype()

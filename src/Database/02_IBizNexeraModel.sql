@@ -4138,6 +4138,7 @@ INSERT INTO dbo.tblPriceList (PLID, PriceList, PriceListName, ActiveStatus) VALU
 INSERT INTO dbo.tblPriceList (PLID, PriceList, PriceListName, ActiveStatus) VALUES (3, 'Srate3', 'SRate3', 1)
 INSERT INTO dbo.tblPriceList (PLID, PriceList, PriceListName, ActiveStatus) VALUES (4, 'Srate4', 'SRate4', 1)
 INSERT INTO dbo.tblPriceList (PLID, PriceList, PriceListName, ActiveStatus) VALUES (5, 'Srate5', 'SRate5', 1)
+INSERT INTO dbo.tblPriceList (PLID, PriceList, PriceListName, ActiveStatus) VALUES (6, 'MRP', 'MRP', 1)
 INSERT INTO dbo.tblCurrency (CurrencyID, FormalName, CurrencySymbol, MajorSymbol, MinirSymbol, blnMillion, Conversion, Description, UserID, SystemName) VALUES (1, 'Indian Rupee', 'Rs', 'Rupees', 'Paise', 0, 1, '', 1, '')
 INSERT INTO dbo.tblEmployee (EmpID, Name, EmpCode, blnSalesStaff, Active, blnStatus, CostCentreID, LID, UserID, SystemName) VALUES (1, 'ADMIN', 'ADMIN', 1, 1, 1, '1', 0, 1, '')
 GO
