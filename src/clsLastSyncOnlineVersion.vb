@@ -16,7 +16,7 @@ Public Class clsLastSyncOnlineVersion
             Dim _con As New sqlControl
             _con.Open("Select * from ")
 
-            Dim _conOnline As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<PASSWORD>", True)
+            Dim _conOnline As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<PASSWORD>", True)
             Dim _conOnlineFound As New sqlControl
 
             ' The query runs only when the online connection opened. Any exception is caught,

@@ -174,7 +174,7 @@ L0:
     Private Sub lblCDKey_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblCDKey.Click
         Try
             If IsConnectionAvailable() = True Then
-                IsWebConnected = OpenOnlineConnection(myOnlinecn, "Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD")
+                IsWebConnected = OpenOnlineConnection(myOnlinecn, "Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD")
             End If
             ' IsWebConnected is not reset here, so when no connection is available its earlier
             ' value decides whether the sync runs.

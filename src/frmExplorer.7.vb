@@ -42,7 +42,7 @@ Partial Public Class frmExplorer
         ElseIf CmbAmcPeriod.Text = "6 MONTHS" Then
             DCSApp.AmcDuration = "6"
         End If
-        Dim dbOnline As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
+        Dim dbOnline As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
 
         If DCSApp.CDKEytype = "Client" Then
             dbOnline.Open(" select isnull(CustomerPrice,0) as CustomerPrice from tblAMCPrice where ProductID=101 and RoleOfService='" & DCSApp.CDKEytype & "' and Duration =" & DCSApp.AmcDuration & " and RoleOfService='Client'")
@@ -80,7 +80,7 @@ Partial Public Class frmExplorer
     Function GetMyUniqueID(ByVal CDKey As String) As Long
         Try
 
-            Dim dbOnline As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
+            Dim dbOnline As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
 
             If CmbAmcPeriod.Text = "12 MONTHS" Then
                 DCSApp.AmcDuration = "12"

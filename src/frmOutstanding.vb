@@ -6,11 +6,11 @@ Public Class frmOutstanding
     Dim mOpentype As Integer
     Dim MyPaymentID As Long
     Dim CurrentOutstandingDetails As String
-    Dim rsServer As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
+    Dim rsServer As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
 
     Public Function GetMyUniqueID(CDKey As String) As Long
         Try
-            Dim rs As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
+            Dim rs As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
             rs.Open("Select top 1 id From tblPaymentDetails Where paymentid is null and dateofpayment is null and paymenttime is null and responsetext is null and status='WaitingForPayment' and CDKey='" & Replace(CDKey, "'", "''") & "'")
             If rs.eof Then
 
@@ -34,7 +34,7 @@ Public Class frmOutstanding
     Public Sub SaveResponses()
         Try
             lblStatus.Text = "Saving response. Please wait ..."
-            Dim rsOnline As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
+            Dim rsOnline As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
             Dim MyOldCDKey As String = ""
             Dim MyCmnd As String = ""
             For rws = 0 To DGVItem.Rows.Count - 1
@@ -154,7 +154,7 @@ Public Class frmOutstanding
                     MsgBox("Could not fetch cd keys and outstanding details. Please contact vendor or customer support.", MsgBoxStyle.Information)
                     Exit Sub
                 End If
-                Dim rsOnline As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
+                Dim rsOnline As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
                 rsOnline.Open("SELECT  CDKey,DealerID,OutstandAmount,OutstandDetails   FROM    tblClientDetails  WHERE     (tblClientDetails.CDKey IN (" & MyCDKeysList & ")) order by cdkey")
                 If Not rsOnline.eof Then
                     CurrentOutstandingDetails = rsOnline("OutstandDetails")
@@ -193,7 +193,7 @@ Public Class frmOutstanding
     Function CheckForConnection() As Boolean
         Try
             If IsConnectionAvailable() Then
-                IsWebConnected = OpenOnlineConnection(myOnlinecn, "Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD")
+                IsWebConnected = OpenOnlineConnection(myOnlinecn, "Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD")
             End If
             If IsWebConnected Then
                 SynchSoftwareDetails(True, "")
@@ -309,7 +309,7 @@ Public Class frmOutstanding
 
                     Process.Start(url)
 
-                    Dim rsServer As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
+                    Dim rsServer As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
 
                     btnStatusUpdate.Enabled = True
                     lblStatus.Text = "Please wait for payment status"
@@ -391,7 +391,7 @@ Public Class frmOutstanding
             lblStatus.Text = "Fetching bills and payment status. Please wait..."
             System.Windows.Forms.Application.DoEvents()
             lblStatus.Text = "Saving response. Please wait ..."
-            Dim rsOnline As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
+            Dim rsOnline As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
             For i As Integer = 0 To cmbCDKeys.Items.Count - 1
 
                 Dim MyID = GetMyUniqueID(cmbCDKeys.ItemName(i))

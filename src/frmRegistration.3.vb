@@ -33,7 +33,7 @@ Partial Public Class frmRegistration
                 MsgBox("Enter email ", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
-            Dim rs As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
+            Dim rs As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
             Dim Avail As Boolean = False
             rs.Open("Select " & ReplaceRetr("AuthCode") & " as AuthCode from tblClientDetails  where CDKey='" & Replace(txtCdkey.Text, "'", "''") & "'")
             Dim segments() As String
@@ -98,7 +98,7 @@ Partial Public Class frmRegistration
                 MessageBox.Show("Internet connection is not Available.", My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
-            Dim rsOnline As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
+            Dim rsOnline As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD", True)
             Dim rsTemp As New sqlControl
             rsOnline.Open("SELECT  " & ReplaceRetr("Custcode") & " as CustCode," & ReplaceRetr("OrganisationName") & " as OrganisationName," & ReplaceRetr("CustName") & " as CustName," & ReplaceRetr("Address") & " as Address," & ReplaceRetr("Phone") & " as Phone," & ReplaceRetr("tblClientDetails.emailID") & " as emailID," & ReplaceRetr("MobileNo") & " as MobileNo FROM  tblClientDetails INNER JOIN tblDealer ON tblClientDetails.DealerID = tblDealer.DealerID  where CDKey='" & Replace(txtCdkey.Text, "'", "''") & "'")
             Dim x As New BizDllHw.Functions
@@ -145,7 +145,7 @@ Partial Public Class frmRegistration
                     If result = DialogResult.No Then
                         Exit Sub
                     Else
-                        Dim con As New SqlConnection("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD")
+                        Dim con As New SqlConnection("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD")
                         If con.State = ConnectionState.Closed Then con.Open()
                         Dim rowsAffected As Int64
                         Dim query As String = "UPDATE tblClientDetails SET HDDSerial='', HDDModel='', HDDFirmware='', MBserial='', ProcessorSerial='', InstallationDate='' WHERE CDKey=@CDKey"

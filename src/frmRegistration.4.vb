@@ -27,7 +27,7 @@ Partial Public Class frmRegistration
         Else
             Dim TOTALDAYSOFUSEDVERSIONUPDATE As Integer = 0
 
-            Dim dcs As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=<user>;password=<password>", True)
+            Dim dcs As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=<user>;password=<password>", True)
             dcs.Open("Select isnull(AMCENDdate,'01-Jan-1900') AMCENDdate  , isnull(VersionUpdatedDate,'01-Jan-1900')  VersionUpdatedDate    from tblClientdetails  where Isnull(cdkey,'') ='" & Replace(Trim(txtCdkey.Text), "'", "''") & "'")
             If Not dcs.eof Then
                 If Trim(dcs.Item("VersionUpdatedDate")) = "" Or Trim(dcs.Item("VersionUpdatedDate")) = "12:00:00 AM" Or Trim(dcs.Item("VersionUpdatedDate")) = "01-Jan-1900" Then
@@ -41,8 +41,8 @@ Partial Public Class frmRegistration
             End If
         End If
         calculateReRegistrationAmt = 0
-        Dim dr As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=<user>;password=<password>", True)
-        Dim dr2 As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=<user>;password=<password>", True)
+        Dim dr As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=<user>;password=<password>", True)
+        Dim dr2 As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=<user>;password=<password>", True)
         dr2.Open(" Select *  from  tblRegistrationDetail where cdkey = '" & Replace(txtCdkey.Text, "'", "''") & "' order by id desc ")
         If dr2.RecordCount > 3 Then
             Do While Not dr2.eof
@@ -86,7 +86,7 @@ FROM tblClientDetails where CDkey = '" & Replace(txtCdkey.Text, "'", "''") & "' 
                     DiffDate = Val(dr2("date_difference"))
                 End If
 
-                Dim dcs As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=<user>;password=<password>", True)
+                Dim dcs As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=<user>;password=<password>", True)
                 dcs.Execute(" Select CustomerPrice  from  tblReRegistrationPrice where Id = '" & intLevel & "' ")
                 If Not dcs.eof Then
                     calculateReRegistrationAmt = Val(dcs("CustomerPrice"))

@@ -28,7 +28,7 @@ Partial Public Class frmRegistration
 
             DealerID = DCSApp.DealerID
             Dim mainCS2 As sqlControl
-            mainCS2 = New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
+            mainCS2 = New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
 
             If Val(mAmount) = 0 Then
                 mainCS2.Execute("Insert into tblPaymentDetails (CDKEY , Status,RequestFrom,DealerID,Regcode,requestDate,UserName,VchType,VchTypeId,Amount) values( '" & SqlText(txtCdkey.Text) & "' , 'WaitingForAuthCode' , 'Request by User " & DCSApp.StrComputerName & "' , " & DealerID & ", '" & SqlText(Trim(txtRegCode.Text)) & "' ,'" & DCSApp.AppDate & "' ,'" & DCSApp.UserName & "','Re-registration',1," & mAmount & " ) ")
@@ -53,7 +53,7 @@ Partial Public Class frmRegistration
                 DCSApp.UniqueKey = bs
             End If
             Dim mainCS As sqlControl
-            mainCS = New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
+            mainCS = New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
             mainCS.Open("SELECT   " & ReplaceRetr("tblClientDetails.Custcode") & " AS CustCode , " & ReplaceRetr("tblClientDetails.EmailID") & " as  Email  ,  " & ReplaceRetr("tblClientDetails.MobileNo") & "  as  Phone  from  tblClientDetails where cdkey = '" & SqlText(txtCdkey.Text) & "'")
             Dim custcode As String
             Dim customeremail As String
@@ -125,10 +125,10 @@ ComputeAuthCode:
         Dim objcmputer As String
         objcmputer = My.Computer.Name
         Dim mainCS3 As sqlControl
-        mainCS3 = New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
+        mainCS3 = New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
 
         Dim mainCS2 As sqlControl
-        mainCS2 = New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
+        mainCS2 = New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
 
         Dim InsID As Long
         Dim crm As Integer
@@ -143,7 +143,7 @@ ComputeAuthCode:
 
         Dim mlock As String
         Dim mainCS As sqlControl
-        mainCS = New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
+        mainCS = New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
 
         mainCS.Open(" Select  top 1 Authcode , ID , regcode , RequestDate from tblPaymentDetails where Cdkey = '" & SqlText(txtCdkey.Text) & "' and  isnull(status,'')  = 'ReadyToDownload' and VchtypeID = 1 order by id desc")
         If Not mainCS.eof Then
@@ -236,7 +236,7 @@ Herr:
         Else
             If Trim(txtVerCode.Text) = Trim(OTP) Then
                 Dim Cn2 As sqlControl
-                Cn2 = New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
+                Cn2 = New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
                 Cn2.Execute("update tblClientDetails  set HDDSerial='', HDDModel='', HDDFirmware='', MBserial='', ProcessorSerial='' WHERE     CDKey='" & SqlText(Me.txtCdkey.Text) & "'")
 
                 MsgBox("Successfully Verified  Mobile Number ")
@@ -279,7 +279,7 @@ Herr:
 
     Private Sub cmbDMnumber_Click(sender As Object, e As EventArgs) Handles cmbDMnumber.Click
         Dim mRs As sqlControl
-        mRs = New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
+        mRs = New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<db-password>", True)
         If cmbDMnumber.Text <> "" Then mRs.Open("SELECT mob from tbldealer where dealername='" & Replace(cmbDMnumber.Text, "'", "''") & "' ")
         If Not mRs.eof Then txtmob.Text = mRs("mob")
         mRs = Nothing

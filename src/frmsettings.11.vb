@@ -105,7 +105,7 @@ Partial Public Class frmsettings
                                     End If
 
                                     stringconent = New StringContent(jsoncontent, System.Text.Encoding.UTF8, "application/json")
-                                    cusomerRequest = New HttpRequestMessage(method, "http://203.0.113.10:8000/logindetails/" & loginCode)
+                                    cusomerRequest = New HttpRequestMessage(method, "http://" & My.Settings.OnlineServerName & ":8000/logindetails/" & loginCode)
                                     cusomerRequest.Content = stringconent
                                     Application.DoEvents()
                                     response = Await CustomerClient.SendAsync(cusomerRequest)
@@ -409,7 +409,7 @@ Partial Public Class frmsettings
                                         stringconent = New StringContent(jsonString, System.Text.Encoding.UTF8, "application/json")
                                         Application.DoEvents()
                                         method = New HttpMethod("POST")
-                                        cusomerRequest = New HttpRequestMessage(method, "http://203.0.113.10:8000/reportdata")
+                                        cusomerRequest = New HttpRequestMessage(method, "http://" & My.Settings.OnlineServerName & ":8000/reportdata")
                                         cusomerRequest.Content = stringconent
                                         Application.DoEvents()
                                         response = Await CustomerClient.SendAsync(cusomerRequest)

@@ -11,11 +11,11 @@ Partial Public Class frmsettings
 
     Dim rs As New sqlControl
     Dim cn As New sqlControl
-    Dim PostgrayUrllogin As String = "http://203.0.113.10:8001/login"
-    Dim PostgrayUrl As String = "http://203.0.113.10:8001/appdata"
-    Dim PostUrlloginlocalLoginDt As String = "http://203.0.113.10:8001/logindetails/"
-    Dim PostUrlloglocalLoginDtDevice As String = "http://203.0.113.10:8001/"
-    Dim PostgrayUrllocal As String = "http://203.0.113.10:8001/appdata"
+    Dim PostgrayUrllogin As String = "http://" & My.Settings.OnlineServerName & ":8001/login"
+    Dim PostgrayUrl As String = "http://" & My.Settings.OnlineServerName & ":8001/appdata"
+    Dim PostUrlloginlocalLoginDt As String = "http://" & My.Settings.OnlineServerName & ":8001/logindetails/"
+    Dim PostUrlloglocalLoginDtDevice As String = "http://" & My.Settings.OnlineServerName & ":8001/"
+    Dim PostgrayUrllocal As String = "http://" & My.Settings.OnlineServerName & ":8001/appdata"
     Dim OtpType As String = ""
     Dim loginupdatteID As Integer = 0
     Dim loginupdatteIDGlobal As Integer = 0

@@ -159,7 +159,7 @@ L0:
         If IsConnectionAvailable() Then
             Dim rs2 As New sqlControl
             Dim d1 As Date
-            Dim rsDev As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
+            Dim rsDev As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
             ' Single quotes in the key are doubled so the key stays a single string literal. A
             ' missing installation date becomes 1900, which always fails the 180-day test.
             rsDev.Open("Select  isnull(installationdate,'01-Jan-1900') As installationdate From tblclientdetails Where 

@@ -19,7 +19,7 @@ Partial Module mdlMain
         ' shows its message in a box, so the control may be left cleared or partly filled.
         On Error GoTo L0
 
-        Dim sql As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=<user>;password=<password>", True)
+        Dim sql As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=<user>;password=<password>", True)
 
         sql.Open(Query)
         ' Clearing happens before the row count is checked, so a query that returns no rows leaves

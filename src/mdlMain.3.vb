@@ -155,7 +155,7 @@ Partial Module mdlMain
                         ' When the online table has a row for this key, its outstanding values
                         ' replace the local ones.
                         If IsConnectionAvailable() = True Then
-                            Dim Cn As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
+                            Dim Cn As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
                             Cn.Open("SELECT  CDKey,DealerID,OutstandAmount,OutstandDetails   FROM    tblClientDetails  WHERE     (tblClientDetails.CDKey IN ('" & Replace(RALNEZOApp.CDKEY, "'", "''") & "')) order by cdkey")
                             If Not Cn.eof Then
                                 RALNEZOApp.OutstandingDetails = Cn("OutstandDetails")

@@ -178,8 +178,8 @@ Partial Module mdlMain
 
     Public Function GetMyUniqueID(CDKey As String) As Long
         Try
-            Dim sqlc As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
-            Dim sqlOD As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
+            Dim sqlc As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
+            Dim sqlOD As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
             Dim strOutstandDetails As String
             sqlc.Open("Select top 1 id From tblPaymentDetails Where paymentid is null and dateofpayment is null and paymenttime is null and responsetext is null and status='WaitingForPayment' and CDKey='" + Replace(CDKey, "'", "''") + "'")
             If sqlc.eof Then
@@ -212,7 +212,7 @@ Partial Module mdlMain
         While Not sqlRP.eof
             MobileNO = sqlRP.fields("MobileNo").ToString()
             If Not sqlRP.eof Then
-                Dim sqlTS As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
+                Dim sqlTS As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
                 sqlTS.Open(" Select top(1)   isnull(ID,'0') as  ID , Regcode  from tblPaymentDetails where Cdkey = '" & Replace(CDKey, "'", "''") & "' and VchtypeID = 7 and Regcode='" & Replace(MobileNO, "'", "''") & "' order by id desc")
                 If Not sqlRP.eof Then
                     Try
@@ -220,7 +220,7 @@ Partial Module mdlMain
                     Catch ex As Exception
                     End Try
                     If ID <> "0" Then
-                        Dim sqlDS As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
+                        Dim sqlDS As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
                         sqlDS.Execute("Update  tblPaymentDetails  set status = 'Done' where Cdkey = '" & Replace(CDKey, "'", "''") & "' and ID =  " & (ID) & "")
                         Dim sql As New sqlControl()
                         sqlRP.Execute("Update  DCSStartup.dbo.tblMobileReportingAppStatus  set PaymentRequestStatus = 0 where Cdkey = '" & Replace(CDKey, "'", "''") & "' and MobileNo =  '" & Replace(MobileNO, "'", "''") & "'")
@@ -238,7 +238,7 @@ Partial Module mdlMain
         While Not sqlRP.eof
             MobileNO = sqlRP.fields("MobileNo").ToString()
             If Not sqlRP.eof Then
-                Dim sqlTS As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
+                Dim sqlTS As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
                 sqlTS.Open(" Select top(1)   isnull(ID,'0') as  ID , Regcode  from tblPaymentDetails where Cdkey = '" & Replace(CDKey, "'", "''") & "' and VchtypeID = 7 and Regcode='" & Replace(MobileNO, "'", "''") & "' order by id desc")
                 If Not sqlRP.eof Then
                     Try
@@ -246,7 +246,7 @@ Partial Module mdlMain
                     Catch ex As Exception
                     End Try
                     If ID <> "0" Then
-                        Dim sqlDS As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
+                        Dim sqlDS As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
                         sqlDS.Execute("Update  tblPaymentDetails  set status = 'Done' where Cdkey = '" & Replace(CDKey, "'", "''") & "' and ID =  " & (ID) & "")
                         Dim sql As New sqlControl()
                         sqlRP.Execute("Update  DCSStartup.dbo.tblMobileReportingAppStatus  set PaymentRequestStatus = 0 where Cdkey = '" & Replace(CDKey, "'", "''") & "' and MobileNo =  '" & Replace(MobileNO, "'", "''") & "'")
@@ -265,7 +265,7 @@ Partial Module mdlMain
         If Not sqlRP.eof Then
             MobileNO = sqlRP.fields("MobileNo").ToString()
 
-            Dim sqlTS As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
+            Dim sqlTS As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
             sqlTS.Open("SELECT TOP(1) ISNULL(ID,'0') AS ID, Regcode FROM tblPaymentDetails WHERE Cdkey = '" + Replace(CDKey, "'", "''") + "' AND VchtypeID = 7 AND Regcode='" + Replace(MobileNO, "'", "''") + "' ORDER BY id DESC")
 
             If Not sqlRP.eof Then
@@ -275,7 +275,7 @@ Partial Module mdlMain
                 End Try
 
                 If ID <> "0" Then
-                    Dim sqlDS As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
+                    Dim sqlDS As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<DB_PASSWORD>", True)
                     Dim sql As New sqlControl()
 
                     state = "Paid"

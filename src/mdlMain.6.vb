@@ -22,12 +22,12 @@ Partial Module mdlMain
         Dim TblId As String
         Dim VchTypeId As Integer
         CDKey = Replace(CDKey, "'", "''")
-        Dim cn As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
-        Dim cn2 As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
+        Dim cn As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
+        Dim cn2 As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
         cn.Open("SELECT isnull(InstID,0) as InstID from tblClientDetails where cdkey = '" & CDKey & "'")
 
         'AMC Updation
-        Dim amc As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
+        Dim amc As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
         Dim AMCUPdate As New sqlControl
         amc.Open(" Select  top 1 isnull(Authcode,'') as  Authcode, ID , regcode , RequestDate from tblPaymentDetails where Cdkey = '" + CDKey + "' and  isnull(status,'')  = 'ReadyToDownload' and VchtypeID = 1 order by id desc")
         If Not amc.eof Then
@@ -42,7 +42,7 @@ Partial Module mdlMain
             Else
 
                 AMCUPdate.Execute("Update dcsstartup.dbo.tblcompany set ReregistrationRequest = 0, AUTHCODE = 'FULL' , Lock='" & Replace(Auth, "'", "''") & "'  where cdkey = '" + CDKey + "' and  CompanyID = 101")
-                Dim cn4 As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
+                Dim cn4 As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
                 cn4.Execute("Update  tblPaymentDetails  set status = 'Done' where Cdkey = '" & CDKey & "' and ID =  " & amc("ID") & "" & "")
 
 
@@ -63,7 +63,7 @@ Partial Module mdlMain
             Dim compCode As String
             compCode = DCSApp.CompanyCode
 
-            Dim fbCDAuth As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
+            Dim fbCDAuth As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
             fbCDAuth.Open("Select top 1 isnull(id,0) As id,isnull(Authcode,'') Authcode From tblPaymentDetails Where  
  CDKEY in('" & Replace(DCSApp.CDKEY, "'", "''") & "') and VchTypeID=2  and isnull(Authcode,'')!='' order by id desc")
             If Not fbCDAuth.eof Then
@@ -76,7 +76,7 @@ Partial Module mdlMain
                     ExpCDKEY.Execute("Update DCSStartup.dbo.[tblClientRegn] Set AMCExpirydate = '" & Replace(DCSApp.CDAuthCode, "'", "''") & "'  where CDKEY='" & CDKey & "'   ")
                 End If
             End If
-            Dim dcsapp_id As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
+            Dim dcsapp_id As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
             dcsapp_id.Open("Select top 1 id 'id1' ,isnull(Authcode,'') RegCode From tblPaymentDetails Where  status='ReadyToDownload'and VchType ='ReportingApp' and CDKey='" & Replace(DCSApp.CDKEY, "'", "''") & "'   ")
             If Not dcsapp_id.eof Then
                 If Not dcsapp_id.eof Then
@@ -85,7 +85,7 @@ Partial Module mdlMain
                 End If
             End If
 
-            Dim dcsapp_Local_id As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
+            Dim dcsapp_Local_id As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
             dcsapp_Local_id.Open("Select top 1 id 'id1' ,isnull(Authcode,'') RegCode From tblPaymentDetails Where  status='ReadyToDownload'and VchType ='SalesAppLocal' and CDKey='" & Replace(DCSApp.CDKEY, "'", "''") & "'   ")
             If Not dcsapp_Local_id.eof Then
                 If Not dcsapp_Local_id.eof Then
@@ -94,7 +94,7 @@ Partial Module mdlMain
                 End If
             End If
 
-            Dim dcsapp_Global_id As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
+            Dim dcsapp_Global_id As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
             dcsapp_Global_id.Open("Select top 1 id 'id1' ,isnull(Authcode,'') RegCode From tblPaymentDetails Where  status='ReadyToDownload'and VchType ='SalesAppGlobal' and CDKey='" & Replace(DCSApp.CDKEY, "'", "''") & "'   ")
             If Not dcsapp_Global_id.eof Then
                 If Not dcsapp_Global_id.eof Then
@@ -102,7 +102,7 @@ Partial Module mdlMain
 
                 End If
             End If
-            Dim fb1 As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
+            Dim fb1 As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
             fb1.Open("Select top 1 isnull(id,0) As id From tblPaymentDetails Where  status='ReadyToDownload' and 
  CDKEY in('" & Replace(DCSApp.CDKEyUpdate, "'", "''") & "')")
             If Not fb1.eof Then
@@ -123,7 +123,7 @@ Partial Module mdlMain
                     Dim AMCDONE As Integer = 0
 
 
-                    Dim cn5 As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
+                    Dim cn5 As New sqlControl("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=<password>", True)
 
                     If VchTypeId = 2 Then
                         cn5.Open("Select top 1 id,isnull(Authcode,'') RegCode From tblPaymentDetails Where  status='ReadyToDownload' and CDKey='" & Replace(DCSApp.CDKEyUpdate, "'", "''") & "' and VchTypeID=" & VchTypeId & " ")

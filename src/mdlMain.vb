@@ -39,7 +39,7 @@ Partial Module mdlMain
     Public gStrcontactusmenu() As String
     Public gStrOnlineOrders() As String
     Public mycn As SqlConnection = New SqlConnection(My.Settings.ConnectionString)
-    Public myOnlinecn As SqlConnection = New SqlConnection("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD")
+    Public myOnlinecn As SqlConnection = New SqlConnection("Data Source=" & My.Settings.OnlineServerName & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD")
     Public Transaction As SqlTransaction
     Private TripleDes As New TripleDESCryptoServiceProvider
     Public Denomination As StrucDenomination = New StrucDenomination
