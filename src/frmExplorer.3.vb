@@ -53,11 +53,11 @@ Partial Public Class frmExplorer
                 If blnTransmenu = True Then
                     ' gStrTransMenuID is read at the same position c as strMenu, not at the grid
                     ' row index li.
-                    DGVExplorer.Rows.Add(New String() {strMenu(c), CStr(Val(gStrTransMenuID(c))), ""})
+                    DGVExplorer.Rows.Add(New String() {strMenu(c), CStr(Val(gStrTransMenuID(c)))})
                     DGVExplorer.Rows.Item(li).MinimumHeight = e
                     li = li + 1
                 Else
-                    DGVExplorer.Rows.Add(New String() {strMenu(c), strMenu(c), ""})
+                    DGVExplorer.Rows.Add(New String() {strMenu(c), strMenu(c)})
                     DGVExplorer.Rows.Item(li).MinimumHeight = e
                     li = li + 1
                 End If

@@ -137,12 +137,12 @@ CREATE TABLE dbo.tblVchType (
     DebitGroupIDs varchar(2000) NULL,
     CreditGroupIDs varchar(2000) NULL,
     ItemClassIDS varchar(2000) NULL,
-    BlnBillWiseDisc numeric(18,0) NULL,
-    BlnItemWisePerDisc numeric(18,0) NULL,
-    BlnItemWiseAmtDisc numeric(18,0) NULL,
+    BlnBillWiseDisc varchar(50) NULL,
+    BlnItemWisePerDisc varchar(50) NULL,
+    BlnItemWiseAmtDisc varchar(50) NULL,
     RoundOffMode numeric(18,0) NULL,
     ItemClassIDS2 varchar(200) NULL,
-    DEFPRINTID2 numeric(18,0) NULL,
+    DEFPRINTID2 varchar(50) NULL,
     gridselectedRow varchar(200) NULL,
     GridHeaderFont varchar(200) NULL,
     GridBackColor varchar(200) NULL,
@@ -152,20 +152,20 @@ CREATE TABLE dbo.tblVchType (
     SearchSQLSettings varchar(max) NULL,
     SearchSql varchar(max) NULL,
     SmartSearchBehavourMode numeric(18,0) NULL,
-    BlnBillDiscAmtEntry numeric(18,0) NULL,
-    intEnterKeyBehavourMode numeric(18,0) NULL,
-    blnRateDiscount numeric(18,0) NULL,
-    intDefaultFocusColumnID numeric(18,0) NULL,
+    BlnBillDiscAmtEntry varchar(50) NULL,
+    intEnterKeyBehavourMode varchar(50) NULL,
+    blnRateDiscount varchar(50) NULL,
+    intDefaultFocusColumnID varchar(50) NULL,
     StrTouchSetting varchar(max) NULL,
     StrCalculationFields varchar(max) NULL,
     CRateCalMethod numeric(18,0) NULL,
-    MMRPSortOrder numeric(18,0) NULL,
-    ItemDiscountFrom numeric(18,0) NULL,
+    MMRPSortOrder varchar(50) NULL,
+    ItemDiscountFrom varchar(50) NULL,
     BLNLOCKPRINT2 numeric(18,0) NULL,
     OrderVchTypeIds varchar(2000) NULL,
     NoteVchTypeIds varchar(2000) NULL,
     QuotationVchTypeIds varchar(2000) NULL,
-    BillDiscountFrom numeric(18,0) NULL,
+    BillDiscountFrom varchar(50) NULL,
     Windowbackcolor varchar(200) NULL,
     contrastbackcolor varchar(200) NULL,
     printcopies numeric(18,0) NULL,
@@ -3872,6 +3872,14 @@ INSERT INTO dbo.tblVchType (VchTypeID, VchType, ParentID, SortOrder, ActiveStatu
 INSERT INTO dbo.tblVchType (VchTypeID, VchType, ParentID, SortOrder, ActiveStatus, ShortKey, EasyKey, Prefix, Sufix, numberingCode, Description, NegativeBalance, BillOnLoss, RoundOffBlock, RoundOffMode, PrimaryCCIDS, SecondaryCCIDS, DEFMOPID, BLNLOCKMOP, DEFTAXMODEID, BLNLOCKTAXMODE, DEFAGENTID, BLNLOCKAGENT, DEFPRICELISTID, BLNLOCKPRICELIST, DEFSALESMANID, BLNLOCKSALESMAN, DEFPRINTID, DEFPRINTID2, BLNLOCKPRINT, BLNLOCKPRINT2, DEFCARDBANKID, DefaultGodownID, ActCFasCostLedger, ActCFasCostLedger4, BLNUseForClientSync, DefaultCriteria, SmartSearchBehavourMode, intEnterKeyBehavourMode, intDefaultFocusColumnID, BlnTouchScreen, BlnBillWiseDisc, BlnItemWisePerDisc, BlnItemWiseAmtDisc, BlnBillDiscAmtEntry, blnRateDiscount, ItemDiscountFrom, BillDiscountFrom, printcopies, blnMobileVoucher, BlnEnableCustomFormColor, BlnHideZeroQtyFromVirtuaSearch, CounterOpen, CounterClosed, CounterBilling, blndateformatter, DEFTAXINCLU, blnMRPRATE, ReturnVchtypeID, UserID, SystemName) VALUES (102, 'Cash Counter', 102, 102, 1, '', '', '', '', 0, 'Cash Counter', 0, 0, 0, 0, '', '', 0, 0, 2, 0, 0, 0, 1, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 'Anywhere', 0, 0, 0, 0, 1, 1, 1, 0, 0, 0, 0, 1, 0, 0, 0, 'Counter Open Ready to Bill', 'Counter Closed', 'HI, Welcome Back Dear . Here is your Invoice summary', 0, 0, 0, 0, 1, '')
 INSERT INTO dbo.tblVchType (VchTypeID, VchType, ParentID, SortOrder, ActiveStatus, ShortKey, EasyKey, Prefix, Sufix, numberingCode, Description, NegativeBalance, BillOnLoss, RoundOffBlock, RoundOffMode, PrimaryCCIDS, SecondaryCCIDS, DEFMOPID, BLNLOCKMOP, DEFTAXMODEID, BLNLOCKTAXMODE, DEFAGENTID, BLNLOCKAGENT, DEFPRICELISTID, BLNLOCKPRICELIST, DEFSALESMANID, BLNLOCKSALESMAN, DEFPRINTID, DEFPRINTID2, BLNLOCKPRINT, BLNLOCKPRINT2, DEFCARDBANKID, DefaultGodownID, ActCFasCostLedger, ActCFasCostLedger4, BLNUseForClientSync, DefaultCriteria, SmartSearchBehavourMode, intEnterKeyBehavourMode, intDefaultFocusColumnID, BlnTouchScreen, BlnBillWiseDisc, BlnItemWisePerDisc, BlnItemWiseAmtDisc, BlnBillDiscAmtEntry, blnRateDiscount, ItemDiscountFrom, BillDiscountFrom, printcopies, blnMobileVoucher, BlnEnableCustomFormColor, BlnHideZeroQtyFromVirtuaSearch, CounterOpen, CounterClosed, CounterBilling, blndateformatter, DEFTAXINCLU, blnMRPRATE, ReturnVchtypeID, UserID, SystemName) VALUES (1005, 'Opening Stock', 1005, 1005, 1, '', '', '', '', 0, 'Opening Stock', 0, 0, 0, 0, '', '', 0, 0, 2, 0, 0, 0, 1, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 'Anywhere', 0, 0, 0, 0, 1, 1, 1, 0, 0, 0, 0, 1, 0, 0, 0, 'Counter Open Ready to Bill', 'Counter Closed', 'HI, Welcome Back Dear . Here is your Invoice summary', 0, 0, 0, 0, 1, '')
 INSERT INTO dbo.tblVchType (VchTypeID, VchType, ParentID, SortOrder, ActiveStatus, ShortKey, EasyKey, Prefix, Sufix, numberingCode, Description, NegativeBalance, BillOnLoss, RoundOffBlock, RoundOffMode, PrimaryCCIDS, SecondaryCCIDS, DEFMOPID, BLNLOCKMOP, DEFTAXMODEID, BLNLOCKTAXMODE, DEFAGENTID, BLNLOCKAGENT, DEFPRICELISTID, BLNLOCKPRICELIST, DEFSALESMANID, BLNLOCKSALESMAN, DEFPRINTID, DEFPRINTID2, BLNLOCKPRINT, BLNLOCKPRINT2, DEFCARDBANKID, DefaultGodownID, ActCFasCostLedger, ActCFasCostLedger4, BLNUseForClientSync, DefaultCriteria, SmartSearchBehavourMode, intEnterKeyBehavourMode, intDefaultFocusColumnID, BlnTouchScreen, BlnBillWiseDisc, BlnItemWisePerDisc, BlnItemWiseAmtDisc, BlnBillDiscAmtEntry, blnRateDiscount, ItemDiscountFrom, BillDiscountFrom, printcopies, blnMobileVoucher, BlnEnableCustomFormColor, BlnHideZeroQtyFromVirtuaSearch, CounterOpen, CounterClosed, CounterBilling, blndateformatter, DEFTAXINCLU, blnMRPRATE, ReturnVchtypeID, UserID, SystemName) VALUES (1500, 'EwayBill', 1500, 1500, 1, '', '', '', '', 0, 'EwayBill', 0, 0, 0, 0, '', '', 0, 0, 2, 0, 0, 0, 1, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 'Anywhere', 0, 0, 0, 0, 1, 1, 1, 0, 0, 0, 0, 1, 0, 0, 0, 'Counter Open Ready to Bill', 'Counter Closed', 'HI, Welcome Back Dear . Here is your Invoice summary', 0, 0, 0, 0, 1, '')
+-- The voucher-type window reads these as text ("" = not set): the lists' first entries (enter key
+-- and cursor focus start at 1), salesman 1 (ADMIN, tblEmployee) as Save needs one, empty texts
+-- elsewhere (an empty StrCalculationFields / StrTouchSetting means every item on).
+UPDATE dbo.tblVchType SET intEnterKeyBehavourMode = '1', intDefaultFocusColumnID = '1', MMRPSortOrder = '0',
+    DEFSALESMANID = 1, StrCalculationFields = '', StrTouchSetting = '', SearchSql = '', SearchSQLSettings = '',
+    ColwidthStr = '', gridColor = '', gridHeaderColor = '', gridselectedRow = '', GridHeaderFont = '',
+    GridBackColor = '', GridAlternatCellColor = '', GridCellColor = '', GridFontColor = '',
+    Windowbackcolor = '', contrastbackcolor = '', OrderVchTypeIds = '', NoteVchTypeIds = '', QuotationVchTypeIds = ''
 GO
 
 -- Print layouts (tblReportXML). A voucher prints its chosen scheme (DEFPRINTID) through the report
@@ -4117,6 +4125,15 @@ INSERT INTO dbo.tblStates (StateID, State, StateCode, CountryID, Country) VALUES
 INSERT INTO dbo.tblStates (StateID, State, StateCode, CountryID, Country) VALUES (37, 'Andhra Pradesh', '37', 1, 'India')
 INSERT INTO dbo.tblStates (StateID, State, StateCode, CountryID, Country) VALUES (38, 'Ladakh', '38', 1, 'India')
 INSERT INTO dbo.tblStates (StateID, State, StateCode, CountryID, Country) VALUES (97, 'Other Territory', '97', 1, 'India')
+GO
+
+-- Company settings as the settings window saves them (AppSettingsManage): an Indian GST company
+-- in Kerala (state 32), India (country 1), 2 currency and 3 quantity decimals.
+INSERT INTO dbo.tblAppSettings (KeyName, ValueName) VALUES ('TaxAndDutiesSettings', 'GST')
+INSERT INTO dbo.tblAppSettings (KeyName, ValueName) VALUES ('ImplimentingStateCode', '32')
+INSERT INTO dbo.tblAppSettings (KeyName, ValueName) VALUES ('countryID', '1')
+INSERT INTO dbo.tblAppSettings (KeyName, ValueName) VALUES ('CurrencyDecimals', '2')
+INSERT INTO dbo.tblAppSettings (KeyName, ValueName) VALUES ('QtyDecimalFormat', '3')
 GO
 
 -- Masters a new item, party and voucher refer to.
