@@ -44,7 +44,7 @@ Partial Public Class frmInwardtransaction
                     Me.txtSearch.Tag = Val(Me.dgvSubMenu.SelectedRows.Item(0).Cells(0).Value.ToString)
                     ' If column 0 of the selection gives Val 0, the item is taken instead from the
                     ' ITEMID cell of the last row.
-                    Dim str As String = Val(Me.dgvSubMenu.Item(Me.dgvSubMenu.Columns.Item("ITEMID").Index, (Me.dgvSubMenu.Rows.Count - 1)).Value)
+                    Dim str As String = Val(Me.dgvSubMenu.Item(Me.dgvSubMenu.Columns.Cast(Of DataGridViewColumn).First(Function(c) UCase(c.Name) = "ITEMID").Index, (Me.dgvSubMenu.Rows.Count - 1)).Value)
 
                     If Val(Me.txtSearch.Tag) > 0 Then
 

@@ -259,7 +259,7 @@ Partial Public Class frmLedger
         On Error Resume Next
         ' The tax grid reloads only when the user changes this combo. Programmatic changes, such
         ' as the clearing done when the account group changes, are ignored.
-        If Me.ActiveControl.Name <> cboHNSCODE.Name Then Exit Sub
+        If Me.ActiveControl Is Nothing OrElse Me.ActiveControl.Name <> cboHNSCODE.Name Then Exit Sub
 
         ' An index of -1 means the selection was cleared, so there is nothing to load.
         If cboHNSCODE.SelectedIndex < 0 Then Exit Sub
@@ -358,7 +358,7 @@ Partial Public Class frmLedger
         Try
             ' This only runs while the grid itself has focus. Current-cell changes made while the
             ' grid is being filled do not apply defaults or recalculate.
-            If Not Me.ActiveControl.Name = Me.dgvOpening.Name Then Exit Sub
+            If Me.ActiveControl Is Nothing OrElse Not Me.ActiveControl.Name = Me.dgvOpening.Name Then Exit Sub
             If e.ColumnIndex = 1 And Me.dgvOpening.Rows(e.RowIndex).Cells(1).Value = Nothing Then
                 Me.dgvOpening.Rows(e.RowIndex).Cells(1).Value = FormatDateTime(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), DateFormat.ShortDate)
             End If

@@ -182,7 +182,7 @@ Partial Public Class frmTouchEntry
                     txtRefNo.Tag = rs.Item("AutoNumRefNo")
                     ' The effective date is applied only when the stored value is not empty;
                     ' otherwise the picker keeps its cleared value.
-                    If Not rs.Item("EffectiveDate") = "" Then DtpEffectiveDate.Value = rs.Item("EffectiveDate")
+                    If IsDate(rs.Item("EffectiveDate")) Then DtpEffectiveDate.Value = rs.Item("EffectiveDate")
 
                     ' Footer grid positions are gross 4, item discount 9, taxable 10,
                     ' non-taxable 11, CGST 13, SGST 14, IGST 15 and net at cTax. A NULL total

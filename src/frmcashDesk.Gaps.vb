@@ -33,9 +33,13 @@ Partial Public Class frmcashDesk
                 Next
                 tlptender.RowStyles(arrRows(r, 0)).Height = IIf(blnShow, 35, 0)
             Next
-            lblCurrency.Visible = chkShowCurency.Checked
-            txtCurrency.Visible = chkShowCurency.Checked
-            tlptender.RowStyles(6).Height = IIf(chkShowCurency.Checked, 35, 0)
+            ' Foreign currency needs currencies enabled for the company; the previous short only
+            ' a customer known by mobile number.
+            Dim blnCurrency As Boolean = chkShowCurency.Checked AndAlso DCSApp.blnCurrency
+            lblCurrency.Visible = blnCurrency
+            txtCurrency.Visible = blnCurrency
+            tlptender.RowStyles(6).Height = IIf(blnCurrency, 35, 0)
+            tlptender.RowStyles(5).Height = IIf(chkExchangeShort.Checked AndAlso MMobileNo <> "", 31, 0)
             btnCurrency.Enabled = chkShowCurency.Checked
             btnNUmberPad.Enabled = chkShownumpad.Checked
             If Not chkShownumpad.Checked AndAlso TabControl1.SelectedIndex = 0 Then TabControl1.SelectedIndex = 2

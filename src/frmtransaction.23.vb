@@ -275,26 +275,26 @@ Partial Public Class frmtransaction
                         ' columns and posts it as a debit instead.
                         Case eVoucherType.SalesReturn, eVoucherType.Purchase
                             ledgerid = Val(dgvAccounts("CrLID", i).Value)
-                            LongDrLID = Val(dgvAccounts("DRLID", i).Value)
+                            LongDrLID = Val(dgvAccounts("DrLID", i).Value)
                             If Val(Val(dgvAccounts("Amount", i).Value)) > 0 Then
                                 crAmount = Format(Val(dgvAccounts("Amount", i).Value & ""), DCSApp.GBizAmtClc)
                                 DrAmount = 0
                             Else
                                 LongDrLID = Val(dgvAccounts("CrLID", i).Value)
-                                ledgerid = Val(dgvAccounts("DRLID", i).Value)
+                                ledgerid = Val(dgvAccounts("DrLID", i).Value)
                                 DrAmount = Format(Math.Abs(Val(dgvAccounts("Amount", i).Value & "")), DCSApp.GBizAmtClc)
                                 crAmount = 0
                             End If
                         ' For a sale or purchase return, the amount always goes into the credit
                         ' argument. Only the order of the two ledgers changes with the sign.
                         Case eVoucherType.Sales, eVoucherType.PurchaseReturn
-                            ledgerid = Val(dgvAccounts("DRLID", i).Value)
+                            ledgerid = Val(dgvAccounts("DrLID", i).Value)
                             LongDrLID = Val(dgvAccounts("CrLID", i).Value)
                             If Val(Val(dgvAccounts("Amount", i).Value)) > 0 Then
                                 crAmount = Format(Math.Abs(Val(dgvAccounts("Amount", i).Value & "")), DCSApp.GBizAmtClc)
                                 DrAmount = 0
                             Else
-                                LongDrLID = Val(dgvAccounts("DRLID", i).Value)
+                                LongDrLID = Val(dgvAccounts("DrLID", i).Value)
                                 ledgerid = Val(dgvAccounts("CrLID", i).Value)
                                 crAmount = Format(Math.Abs(Val(dgvAccounts("Amount", i).Value)), DCSApp.GBizAmtClc)
                                 DrAmount = 0
@@ -305,10 +305,10 @@ Partial Public Class frmtransaction
                         Dim strRefDesc As String = ""
                         ' Only these four descriptions get a reference text. Tax and taxable rows
                         ' are posted with an empty one.
-                        If dgvAccounts("Desc", i).Value = "CashDiscount" Then strRefDesc = "CASHDISCOUNT"
-                        If dgvAccounts("Desc", i).Value = "OtherExpense" Then strRefDesc = "OtherExpense".ToUpper
-                        If dgvAccounts("Desc", i).Value = "RoundOff" Then strRefDesc = "RoundOff".ToUpper
-                        If dgvAccounts("Desc", i).Value = "AgentCommission" Then strRefDesc = "AgentCommission".ToUpper
+                        If dgvAccounts("DESC", i).Value = "CashDiscount" Then strRefDesc = "CASHDISCOUNT"
+                        If dgvAccounts("DESC", i).Value = "OtherExpense" Then strRefDesc = "OtherExpense".ToUpper
+                        If dgvAccounts("DESC", i).Value = "RoundOff" Then strRefDesc = "RoundOff".ToUpper
+                        If dgvAccounts("DESC", i).Value = "AgentCommission" Then strRefDesc = "AgentCommission".ToUpper
                         VoucherInsert(cmbCostCentre.ItemData(cmbCostCentre.SelectedIndex), mytrans.MVchTypeID, Format(dtpVchDate.Value, "dd/MMM/yyyy"), dateandTime, Val(LongDrLID.ToString),
                       Val(ledgerid.ToString), Val(txtVchNo.Tag), txtvchnoPrefix.Text & txtVchNo.Text, strRefDesc, Format(Val(DrAmount & ""), DCSApp.GBizAmtClc), Format(Val(crAmount & ""), DCSApp.GBizAmtClc), cmbagent.ItemData(cmbagent.SelectedIndex), cmbStaff.ItemData(cmbStaff.SelectedIndex), 0, 0, False, txtNarration.Text, "")
                     End If

@@ -4143,6 +4143,8 @@ INSERT INTO dbo.tblCategories (CategoryID, Category, CatDiscPer, Remarks, Parent
 INSERT INTO dbo.tblManufacturer (MnfID, MnfName, DiscPer, UserID, SystemName) VALUES (1, 'GENERAL', 0, 1, '')
 INSERT INTO dbo.tblProductGroup (PGID, PGName, PGDiscPer, UserID, SystemName) VALUES (1, 'GENERAL', 0, 1, '')
 INSERT INTO dbo.tblDepartment (DepartmentID, Department, Description, UserID, SystemName) VALUES (1, 'GENERAL', '', 1, '')
+-- Agent 0 is the no-agent default (tblVchType.DEFAGENTID 0); a voucher is refused without an agent.
+INSERT INTO dbo.tblAgent (AgentID, AgentName, AgentCode, LID, Area, Commission, AgentDiscount, blnItemwiseCommission, UserID, SystemName) VALUES (0, 'NONE', 'NONE', 0, '', 0, 0, 0, 1, '')
 INSERT INTO dbo.tblUnit (UnitID, UnitName, DefaultUnitName, NoOfUnit, DefaultUnitConv, AlterUnitName, AlterUnitConv, Alter2UnitName, Alter2UnitConv, UserID, SystemName) VALUES (1, 'NOS', 'NOS', 1, 1, '', 0, '', 0, 1, '')
 INSERT INTO dbo.tblUnit (UnitID, UnitName, DefaultUnitName, NoOfUnit, DefaultUnitConv, AlterUnitName, AlterUnitConv, Alter2UnitName, Alter2UnitConv, UserID, SystemName) VALUES (2, 'PCS', 'PCS', 1, 1, '', 0, '', 0, 1, '')
 INSERT INTO dbo.tblUnit (UnitID, UnitName, DefaultUnitName, NoOfUnit, DefaultUnitConv, AlterUnitName, AlterUnitConv, Alter2UnitName, Alter2UnitConv, UserID, SystemName) VALUES (3, 'KG', 'KG', 1, 1, '', 0, '', 0, 1, '')

@@ -56,7 +56,9 @@ Public Class ComboBoxDCS
 
     ' Selects the first item whose id is ItemData; with none, nothing is selected.
     Public Sub SelectItem(ByVal ItemData As Object)
-        Me.SelectedIndex = FindData(Me.Items, ItemData)
+        ' An id not in the list leaves the selection as it is (frmItemMaster selects index 0, then "LOCAL").
+        Dim i As Integer = FindData(Me.Items, ItemData)
+        If i >= 0 Then Me.SelectedIndex = i
     End Sub
 
     ' The id of the item at Index (the selected one when omitted); 0 when there is none.

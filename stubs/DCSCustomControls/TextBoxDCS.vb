@@ -400,6 +400,8 @@ Public Class TextBoxDCS
 
     Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
         If mSwitching Then Return
+        ' Typing over a shown hint (Mono gives the first box focus without Enter) makes it text.
+        If mInlineShown Then mInlineShown = False : ApplyLook()
         MyBase.OnTextChanged(e)
     End Sub
 
@@ -422,6 +424,11 @@ Public Class TextBoxDCS
         mInside = True
         ApplyLook()
         MyBase.OnEnter(e)
+    End Sub
+
+    Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)
+        If Not mInside Then mInside = True : ApplyLook()
+        MyBase.OnGotFocus(e)
     End Sub
 
     Protected Overrides Sub OnLeave(ByVal e As EventArgs)

@@ -732,7 +732,9 @@ Public Class Session
             End If
         Next
         NonQuery("SET " & String.Join(", ", setup))
-        Exec("CALL " & Translator.Q(procDb) & "." & Translator.Q(name) & "(" & String.Join(", ", callArgs) & ")", frame)
+        ' The CALL's row count goes to the client as SQL Server's in-procedure counts do (ExecuteNonQuery
+        ' of an EXEC returns the rows the procedure changed).
+        Exec("CALL " & Translator.Q(procDb) & "." & Translator.Q(name) & "(" & String.Join(", ", callArgs) & ")", frame, &HE0)
         Dim outs = args.Where(Function(a) a.IsOutput).ToList()
         Dim row = Rows("SELECT @tds_return" & String.Concat(outs.Select(Function(a) ", " & a.BoundTo)))(0)
         For i = 0 To outs.Count - 1
