@@ -3834,6 +3834,10 @@ INSERT INTO dbo.tblCompanyMaster (CompanyId, CompanyName, CompanyCode, Address, 
     FystartDate, FyEndDate, SoftwareType, CDKEY, ClientID)
 VALUES (1, 'IBizNexeraModel', 'IBizNexeraModel', '', '', 'Kerala-32', '', 'India', '', '', '', '', '', '', '', '', '',
     '20250401', '20260331', '', '', '')
+-- The financial year (April to March) is the one that holds the day the database is made, so the
+-- voucher windows' date range takes today's date.
+UPDATE dbo.tblCompanyMaster SET FystartDate = DATEADD(month, 3, DATEADD(year, YEAR(DATEADD(month, -3, GETDATE())) - 1900, CAST('19000101' AS datetime)))
+UPDATE dbo.tblCompanyMaster SET FyEndDate = DATEADD(day, -1, DATEADD(year, 1, FystartDate))
 GO
 
 -- The administrator: user group 1 and user 1 pass every permission check (CheckUserPermission).
