@@ -277,7 +277,7 @@ Partial Public Class frmInwardtransaction
                     Select Case mytrans.MParentVchTypeID
                         Case 2, 3
                             VchslNo = Val(dgvAccounts.Item("CrLID", i).Value)
-                            ldgid = Val(dgvAccounts.Item("DRLID", i).Value)
+                            ldgid = Val(dgvAccounts.Item("DrLID", i).Value)
                             If Val(Val(dgvAccounts.Item("Amount", i).Value)) > 0 Then
                                 creditamt = Math.Abs(Val(dgvAccounts.Item("Amount", i).Value))
                                 Debitamt = 0
@@ -287,7 +287,7 @@ Partial Public Class frmInwardtransaction
                             End If
 
                         Case 1, 4
-                            VchslNo = Val(dgvAccounts.Item("DRLID", i).Value)
+                            VchslNo = Val(dgvAccounts.Item("DrLID", i).Value)
                             ldgid = Val(dgvAccounts.Item("CrLID", i).Value)
                             If Val(Val(dgvAccounts.Item("Amount", i).Value)) < 0 Then
                                 creditamt = Math.Abs(Val(dgvAccounts.Item("Amount", i).Value))
@@ -302,9 +302,9 @@ Partial Public Class frmInwardtransaction
                     Dim entryType As String = ""
                     ' Only the cash discount, other expense and round-off lines get an entry type.
                     ' Taxable, exempt and tax lines are inserted with a blank one.
-                    If dgvAccounts.Item("Desc", i).Value = "CashDiscount" Then entryType = "CASHDISCOUNT"
-                    If dgvAccounts.Item("Desc", i).Value = "OtherExpense" Then entryType = "OtherExpense".ToUpper
-                    If dgvAccounts.Item("Desc", i).Value = "RoundOff" Then entryType = "RoundOff".ToUpper
+                    If dgvAccounts.Item("DESC", i).Value = "CashDiscount" Then entryType = "CASHDISCOUNT"
+                    If dgvAccounts.Item("DESC", i).Value = "OtherExpense" Then entryType = "OtherExpense".ToUpper
+                    If dgvAccounts.Item("DESC", i).Value = "RoundOff" Then entryType = "RoundOff".ToUpper
                     Dim lDiscustom As Long = 0
                     ' A failed insert returns False at once. Lines already inserted for this
                     ' invoice stay in tblVoucher.

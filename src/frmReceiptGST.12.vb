@@ -149,7 +149,7 @@ Partial Public Class frmReceiptGST
                 If Val(dgvAccounts.Item("Amount", Ctr).Value) = 0 Then Continue For
                 If IsSales = True Then
                     TmpCRLID = Val(dgvAccounts.Item("CrLID", Ctr).Value)
-                    TmpDRLID = Val(dgvAccounts.Item("DRLID", Ctr).Value)
+                    TmpDRLID = Val(dgvAccounts.Item("DrLID", Ctr).Value)
                     ' In Debit mode a positive amount debits DRLID. A negative amount is credited
                     ' as its absolute value, so -50 posts a credit of 50.
                     If Val(Val(dgvAccounts.Item("Amount", Ctr).Value)) > 0 Then
@@ -164,7 +164,7 @@ Partial Public Class frmReceiptGST
                     ' For receipts in Credit mode the debit and credit ledgers are swapped, and
                     ' the sign test is reversed. A negative amount becomes a debit, and a positive
                     ' one a credit.
-                    TmpCRLID = Val(dgvAccounts.Item("DRLID", Ctr).Value)
+                    TmpCRLID = Val(dgvAccounts.Item("DrLID", Ctr).Value)
                     TmpDRLID = Val(dgvAccounts.Item("CrLID", Ctr).Value)
                     If Val(Val(dgvAccounts.Item("Amount", Ctr).Value)) < 0 Then
                         TmpDRAmount = Math.Abs(Val(dgvAccounts.Item("Amount", Ctr).Value))

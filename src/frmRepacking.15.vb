@@ -382,7 +382,7 @@ ErrLabel:
                 Select Case mytrans.MParentVchTypeID
                     Case 20
                         CrLID = Val(dgvAccounts("CrLID", mItemGridRow).Value)
-                        DrLID = Val(dgvAccounts("DRLID", mItemGridRow).Value)
+                        DrLID = Val(dgvAccounts("DrLID", mItemGridRow).Value)
 
                         ' A positive amount is posted as a debit and a negative one as a credit of
                         ' its absolute value.

@@ -363,7 +363,7 @@ Partial Public Class frmtransaction
 
                             Case 2, 3
                                 _IledgerID = Val(dgvAccounts("CrLID", i).Value)
-                                IledgerID = Val(dgvAccounts("DRLID", i).Value)
+                                IledgerID = Val(dgvAccounts("DrLID", i).Value)
 
                                 ' The grid's two ledger columns keep their meaning, and the parent
                                 ' type decides the side. Types 2 and 3 post with the DRLID ledger
@@ -374,14 +374,14 @@ Partial Public Class frmtransaction
                                     Amt = 0
                                 Else
                                     IledgerID = Val(dgvAccounts("CrLID", i).Value)
-                                    _IledgerID = Val(dgvAccounts("DRLID", i).Value)
+                                    _IledgerID = Val(dgvAccounts("DrLID", i).Value)
 
                                     Amt = Format(Math.Abs(Val(dgvAccounts("Amount", i).Value)), DCSApp.GBizAmtClc) 'amt.credit
                                     amtdr = 0
                                 End If
 
                             Case 1, 4
-                                _IledgerID = Val(dgvAccounts("DRLID", i).Value)
+                                _IledgerID = Val(dgvAccounts("DrLID", i).Value)
                                 IledgerID = Val(dgvAccounts("CrLID", i).Value)
 
                                 ' Types 1 and 4 mirror this: CrLID leads and a positive amount is
@@ -391,7 +391,7 @@ Partial Public Class frmtransaction
                                     amtdr = 0
                                 Else
 
-                                    IledgerID = Val(dgvAccounts("DRLID", i).Value)
+                                    IledgerID = Val(dgvAccounts("DrLID", i).Value)
                                     _IledgerID = Val(dgvAccounts("CrLID", i).Value)
 
                                     amtdr = Format(Math.Abs(Val(dgvAccounts("Amount", i).Value)), DCSApp.GBizAmtClc)
@@ -403,10 +403,10 @@ Partial Public Class frmtransaction
                         ' rows are skipped as well.
                         If amtdr <> 0 Or Amt <> 0 Then
                             Dim newdesc As String = ""
-                            If dgvAccounts("Desc", i).Value = "CashDiscount" Then newdesc = "CASHDISCOUNT" ''to insert discount in bill wise system ledger desc must more than svdiscount
-                            If dgvAccounts("Desc", i).Value = "OtherExpense" Then newdesc = "OtherExpense".ToUpper
-                            If dgvAccounts("Desc", i).Value = "RoundOff" Then newdesc = ("RoundOff").ToUpper
-                            If dgvAccounts("Desc", i).Value = "AgentCommission" Then newdesc = "AgentCommission".ToUpper
+                            If dgvAccounts("DESC", i).Value = "CashDiscount" Then newdesc = "CASHDISCOUNT" ''to insert discount in bill wise system ledger desc must more than svdiscount
+                            If dgvAccounts("DESC", i).Value = "OtherExpense" Then newdesc = "OtherExpense".ToUpper
+                            If dgvAccounts("DESC", i).Value = "RoundOff" Then newdesc = ("RoundOff").ToUpper
+                            If dgvAccounts("DESC", i).Value = "AgentCommission" Then newdesc = "AgentCommission".ToUpper
 
                             ' A zero result from VoucherInsert stops posting and returns False.
                             If VoucherInsert(cmbCostCentre.ItemData(cmbCostCentre.SelectedIndex), mytrans.MVchTypeID, Format(dtpVchDate.Value, "dd/MMM/yyyy"), sysdate, Val(IledgerID.ToString), Val(_IledgerID.ToString), Val(txtVchNo.Tag), txtvchnoPrefix.Text & txtVchNo.Text, newdesc, Val(Amt), Val(amtdr), cmbagent.ItemData(cmbagent.SelectedIndex), cmbStaff.ItemData(cmbStaff.SelectedIndex), 0, 0, False, txtNarration.Text, "") = 0 Then
