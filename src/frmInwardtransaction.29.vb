@@ -191,10 +191,10 @@ Partial Public Class frmInwardtransaction
                 Select Case mytrans.MParentVchTypeID
                     Case enumObjectType.PurChase, enumObjectType.DebitNote
                         sqlFIFO = New sqlControl
-                        sqlFIFO.Open("select WACrate,WACrateTaxIncluxive from tblStockAvgPerday where WACrate>0 and vchdate < = '" & Format(Me.dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique =(select m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & strBatchCode.Replace("'", "''") & "' or m.Unit2Batchunique ='" & strBatchCode.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & strBatchCode.Replace("'", "''") & "' )  and Itemid = " & Val(Me.DGVItem(cItemID, LngCurrentItemRowID).Value.ToString).ToString & " order by tblStockAvgPerday.vchdate desc")
+                        sqlFIFO.Open("select WACrate,WACrateTaxInclusive from tblStockAvgPerday where WACrate>0 and vchdate < = '" & Format(Me.dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique =(select m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & strBatchCode.Replace("'", "''") & "' or m.Unit2Batchunique ='" & strBatchCode.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & strBatchCode.Replace("'", "''") & "' )  and Itemid = " & Val(Me.DGVItem(cItemID, LngCurrentItemRowID).Value.ToString).ToString & " order by tblStockAvgPerday.vchdate desc")
                         If Not sqlFIFO.eof Then
                             dblCRate = sqlFIFO("WACrate")
-                            BaseCInclusive = sqlFIFO("WACrateTaxIncluxive")
+                            BaseCInclusive = sqlFIFO("WACrateTaxInclusive")
                         Else
                             dblCRate = Val(Me.DGVItem(cCRate, LngCurrentItemRowID).Value.ToString)
                             BaseCInclusive = Val(Me.DGVItem(cBaseCInclusive, LngCurrentItemRowID).Value.ToString)

@@ -510,6 +510,8 @@ Public Class TextBoxDCS
         End If
         e.SuppressKeyPress = True
         e.Handled = True
-        If Me.Parent IsNot Nothing Then Me.Parent.SelectNextControl(Me, Not e.Shift, True, True, True)
+        ' The form walks the whole tab order; a parent panel holding only this box would wrap to it.
+        Dim host As Control = If(CType(Me.FindForm(), Control), Me.Parent)
+        If host IsNot Nothing Then host.SelectNextControl(Me, Not e.Shift, True, True, True)
     End Sub
 End Class
